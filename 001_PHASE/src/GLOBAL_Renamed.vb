@@ -21,6 +21,8 @@ Module GLOBAL_Renamed
     Public Black As Color = Color.FromName("Black")
     Public White As Color = Color.FromName("White")
     Public LightBlue As Color = Color.FromName("LightBlue")
+    Public fnBack As Color = Color.FromName("White")
+    Public fnFore As Color = Color.FromName("Black")
 
     Public idProg As Integer 'used for error routine
     Public WWordPad As String ' file to use WORDPAD

@@ -223,7 +223,7 @@ Bad_Parameters:
 		Dim Index As Integer = Text1.GetIndex(eventSender)
 		' The first key typed after entering a box replaces its contents.
 		If FirstKey = 0 Then
-			Text1(Index).Text = GLOBAL_Renamed.TextInitial
+			GLOBAL_Renamed.TextInitial = Text1(Index).Text
 			Text1(Index).Text = ""
 			FirstKey = 1
 		End If

@@ -175,7 +175,7 @@ Error_Renamed:
             FIRSTKEY = 1
         End If
         Select Case index
-            Case 0 To 10
+            Case 0, 1, 3 To 10
                 Select Case KeyAscii
 
                     Case Asc("0") To Asc("9")
@@ -186,7 +186,7 @@ Error_Renamed:
                         KeyAscii = 0
                         Call Beep()
                 End Select
-            Case 11
+            Case 2
                 Select Case KeyAscii
 
                     Case Asc("0") To Asc("9")
@@ -214,7 +214,7 @@ Error_Renamed:
             X = COMPUTE.EVAL(txtFIELD(index).Text)
             If Err.Number > 0 Then Call Beep() : X = COMPUTE.EVAL(TextInitial)
             Select Case index
-                Case 11
+                Case 2
                     If X < 1 Then X = 1
                     txtFIELD(index).Text = COMPUTE.NSTR(X, 4)
                 Case 4

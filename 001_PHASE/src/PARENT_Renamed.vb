@@ -41,7 +41,7 @@ Friend Class PARENT_Renamed
             FILENAME = DM
             ' A remembered project that has since been deleted leaves FILENAME set but loads
             ' nothing.
-            If FILEEXISTS(FILENAME) Then
+            If FILEEXISTS(FILENAME & FDESIG) Then
                 MINILOAD()
             Else
                 FindForm.Text = MINITITLE & " [NO FILE LOADED]"

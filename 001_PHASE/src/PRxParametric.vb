@@ -67,7 +67,7 @@ Friend Class PRxParametric
         AntennaSpacing = x * lob  'ELEMENT SPACING at PRxFreqLow
         YSpace = AntennaSpacing * AntennaSpacing 'ELEMENT AREA at PRxFreqLow in wavelengths squared
 
-        If GTLattice = 1 Then 'HEXAGONAL
+        If PRxLattice = 1 Then 'HEXAGONAL
             ' A hexagonal cell is √3/2, about 0.866, of the square cell area for the same spacing.
             YSpace = Math.Sqrt(3) * YSpace / 2  'AREA OF HEXAGON IN WAVELENGTHS SQUARED #2
         End If 'END HEXAGONAL
@@ -79,7 +79,7 @@ Friend Class PRxParametric
         AntennaSpacing = x * hib  'ELEMENT SPACING at PRxFreqHigh
         YSpace = AntennaSpacing * AntennaSpacing 'ELEMENT AREA at PRxFreqHigh in wavelengths squared
 
-        If GTLattice = 1 Then 'HEXAGONAL
+        If PRxLattice = 1 Then 'HEXAGONAL
             YSpace = Math.Sqrt(3) * YSpace / 2  'AREA OF HEXAGON IN WAVELENGTHS SQUARED #2
         End If 'END HEXAGONAL
 
@@ -211,7 +211,7 @@ RxArrayAnalysisError:
 
         PrintLine(3, "Low frequency (GHz)", TAB(22), NSTR(PRxFreqLow, 1), TAB(32), "cost per element ($)", TAB(55), NSTR(PRxCostElement, 1))
         PrintLine(3, "High frequency (GHz)", TAB(22), NSTR(PRxFreqHigh, 1), TAB(32), "scan angle (deg)", TAB(55), NSTR(PRxScanAngle, 1))
-        PrintLine(3, "Element gain (dB)", TAB(22), NSTR(PRxElementGain, 1), TAB(32), TAB(32), "lattice type", TAB(55), LatticeType(TxLattice))
+        PrintLine(3, "Element gain (dB)", TAB(22), NSTR(PRxElementGain, 1), TAB(32), TAB(32), "lattice type", TAB(55), LatticeType(PRxLattice))
 
         PrintLine(3, "Lowest frequency spacing is shown for both architectures.")
         PrintLine(3, " ")
@@ -386,6 +386,9 @@ PAError1:
         'Execute
         TEMP3 = ""
         TEMP4 = ""
+        ParRxCombo1 = Combo1.SelectedIndex : ParRxCombo2 = Combo2.SelectedIndex : ParRxCombo3 = Combo3.SelectedIndex
+        ParRx0 = EVAL(Text1(0).Text) : ParRx1 = EVAL(Text1(1).Text) : ParRx2 = EVAL(Text1(2).Text)
+        ParRx3 = EVAL(Text1(3).Text) : ParRx4 = EVAL(Text1(4).Text) : ParRx5 = EVAL(Text1(5).Text)
 
         Parametric_Analysis(TEMP3, TEMP4, PAError)
         If PAError = 1 Then Exit Sub

@@ -258,6 +258,18 @@ L2:
 
     End Sub
 
+    ''' <summary>
+    ''' After a failed editor launch: rewrites PHASE GOLD.ini (FILENAME, WWordPad) as MINILOAD does.
+    ''' </summary>
+    Public Sub ApplicationChange(ByVal AppType As Short)
+        On Error Resume Next
+        FileClose(1)
+        FileOpen(1, DIRNAME & "PHASE GOLD.ini", OpenMode.Output)
+        PrintLine(1, FILENAME)
+        PrintLine(1, WWordPad)
+        FileClose(1)
+    End Sub
+
     Public Sub MINISAVE()
         Dim FileInput As String
         On Error GoTo L1

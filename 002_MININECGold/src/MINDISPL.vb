@@ -197,7 +197,7 @@ Partial Module MINDISPL
 		End If
 		
 		PowerNetLoss(F) = 0
-		NetTotal = NNetwork + NNetwork
+		NetTotal = NNetwork + NTxLines
 		If NetTotal > 0 Then
 			FileClose(10)
 			FileOpen(10, FILENAME & ".NET", OpenMode.Input)

@@ -1,0 +1,3 @@
+Friend Class NoiseFigure
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class PTxParametric
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class RxGT
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class RxPhasedArray
+    Inherits System.Windows.Forms.Form
+End Class

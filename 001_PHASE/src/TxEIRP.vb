@@ -1,0 +1,3 @@
+Friend Class TxEIRP
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class TxPhasedArray
+    Inherits System.Windows.Forms.Form
+End Class
