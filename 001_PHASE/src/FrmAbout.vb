@@ -17,7 +17,7 @@ Partial Friend Class FrmAbout
     Private Sub FrmAbout_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.Font = FSLarge
         Me.Icon = New Icon(GLOBAL_Renamed.MINIICON)
-        Me.picIcon.Image = Image.FromFile(GLOBAL_Renamed.MINIICON)
+        Me.picIcon.Image = New Icon(GLOBAL_Renamed.MINIICON).ToBitmap()
         Me.Text = "ABOUT " & GLOBAL_Renamed.MINITITLE
         lblTitle.Text = GLOBAL_Renamed.MINITITLE
         Me.lblTitle.Font = FSLarge

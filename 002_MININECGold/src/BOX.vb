@@ -729,7 +729,7 @@ OUT__Renamed:
 		If Combo1.SelectedIndex = 1 Then
 			WireCheck2()
 		End If
-		DIRTY = DirtyFlag.ModelDirty
+		DIRTY = 1
 		Me.Close()
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Arrow
 	End Sub

@@ -220,6 +220,7 @@ Module GLOBAL_Renamed
     Public ListBoxValue3 As Single
     Public EFFSCALE As Short
     Public PATTYPE As Short
+    Public Enum pat : Spherical : Geographic : End Enum
     Public VSCALE As Single
     Public GDiel As Single
     Public GCon As Single
@@ -260,6 +261,7 @@ Module GLOBAL_Renamed
     Public ChargeTotal As Short
     Public nChart As Short
     Public DISTYPE As Short
+    Public Const DISADMIT As Short = 0, DISZ As Short = 1, DISCOUPLE As Short = 3, DISCURRENT As Short = 4, DISCHARGE As Short = 5, DISNFS As Short = 7, DISNFA As Short = 8, DISNRE As Short = 9, DISNRS As Short = 10
     Public NUMPLOT As Short
     Public PD1 As Short
     Public PD2 As Short

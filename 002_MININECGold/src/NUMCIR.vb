@@ -155,7 +155,7 @@ Friend Class NumCir
                 M = EVAL(TEXTINITIAL)
             End If
 
-            txtSYMMETRY(Index).Text = NSTR(M)
+            txtSYMMETRY(Index).Text = NSTR(M, 4)
         End If
 
         txtSYMMETRY(Index).ForeColor = fnFore

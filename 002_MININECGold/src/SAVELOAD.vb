@@ -970,7 +970,7 @@ Path:
 
     ' if there is no file name then initialize and return
     If Len(FILENAME) = 0 Then
-      My.Forms.PARENT.Text = MINITITLE & " [NO FILE LOADED]"
+      My.Forms.PARENT_Renamed.Text = MINITITLE & " [NO FILE LOADED]"
       INITIALIZE()
       DIRTY = 1
       Exit Sub
@@ -978,7 +978,7 @@ Path:
 
     ' read geometry data file
     MERR = "LOADING PROBLEM DESCRIPTION"
-    My.Forms.PARENT.Text = MINITITLE & " - Loading file"
+    My.Forms.PARENT_Renamed.Text = MINITITLE & " - Loading file"
 
     ' initialize parameters to the defaults
     INITIALIZE()
@@ -1468,9 +1468,9 @@ LoadPort: 'read ports for current or voltage
 
     ' update the heading of MININEC
     If Len(FILENAME) > 0 Then
-      My.Forms.PARENT.Text = MINITITLE & " [" & FILENAME & "]"
+      My.Forms.PARENT_Renamed.Text = MINITITLE & " [" & FILENAME & "]"
     Else
-      My.Forms.PARENT.Text = MINITITLE & " [NO FILE LOADED]"
+      My.Forms.PARENT_Renamed.Text = MINITITLE & " [NO FILE LOADED]"
     End If
     Cursor.Current = Cursors.Default
 
@@ -1564,7 +1564,7 @@ Path:
     Msg = "File cannot be loaded!"
     MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
     FILENAME = ""
-    My.Forms.PARENT.Text = MINITITLE & " [NO FILE LOADED]"
+    My.Forms.PARENT_Renamed.Text = MINITITLE & " [NO FILE LOADED]"
     INITIALIZE()
   End Sub
 
@@ -1718,7 +1718,7 @@ Path:
       End If
     End If
 
-    My.Forms.PARENT.Text = MINITITLE & " - Saving file"
+    My.Forms.PARENT_Renamed.Text = MINITITLE & " - Saving file"
 
     ' set frequency change, factors
     DimChange(4) = 299.8 / (LFREQ(1) * FREQCHANGE(FreqType)) / 360.0
@@ -2081,9 +2081,9 @@ Path:
 
     ' update title
     If Len(FILENAME) > 0 Then
-      My.Forms.PARENT.Text = MINITITLE & " [" & FILENAME & "]"
+      My.Forms.PARENT_Renamed.Text = MINITITLE & " [" & FILENAME & "]"
     Else
-      My.Forms.PARENT.Text = MINITITLE & " [NO FILE LOADED]"
+      My.Forms.PARENT_Renamed.Text = MINITITLE & " [NO FILE LOADED]"
     End If
     Cursor.Current = Cursors.Default
 

@@ -16,7 +16,7 @@ Partial Friend Class frmAbout
 		Label2.BackColor = fnBack
         ' MINIICON must name an existing image file, since Image.FromFile throws otherwise and
         ' this handler has no error trap.
-        picIcon.Image = System.Drawing.Image.FromFile(MINIICON)
+        picIcon.Image = New System.Drawing.Icon(MINIICON).ToBitmap()
         Me.lblTitle.Text = MINITITLE & " " & MINIVERSION
         Label2.Text = "May 2023"
 	End Sub

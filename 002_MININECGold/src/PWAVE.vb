@@ -1,0 +1,5 @@
+Option Strict Off
+Option Explicit On
+Friend Class PWAVE
+	Inherits System.Windows.Forms.Form
+End Class

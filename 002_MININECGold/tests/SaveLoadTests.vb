@@ -1,0 +1,33 @@
+Option Strict Off
+Imports MININEC_Gold
+
+Public Class SaveLoadTests
+    Public Sub New()
+        Start()
+    End Sub
+
+    <Fact>
+    Public Sub AModelIsSavedAndLoadedWithEveryFieldKept()
+        Dipole()
+        EnvType = 1 : DN(3, 1) = 0 : CoorType = 0 : DimType = 0
+        stype(1) = 2 : PHASE(1) = 30 : CPORT1 = 2 : CPORT2 = 9
+        NLOADS = 1 : ReDim LPORT(1), RLOAD(1), XLOAD(1), DLOAD(1), CLOAD(1), LCIRCUIT(1)
+        LPORT(1) = 5 : RLOAD(1) = 12 : XLOAD(1) = 3
+        Resistivity = 0.0001 : PROBLEMDESC = "test dipole"
+        SEGMENTATION()
+        MINISAVE()
+        INITIALIZE()
+        MINILOAD()
+        Assert.Equal(1, EnvType)
+        Assert.Equal(0.25!, DN(3, 2))
+        Assert.Equal(20, NS(1))
+        Assert.Equal(20, NP)          ' 19 interior pulses and the grounded end
+        Assert.Equal(285.0!, LFREQ(1))
+        Assert.Equal({10S, 2S}, {VPORT(1), stype(1)})
+        Assert.Equal(30.0!, PHASE(1))
+        Assert.Equal({2S, 9S}, {CPORT1, CPORT2})
+        Assert.Equal({5.0!, 12.0!, 3.0!}, {CSng(LPORT(1)), RLOAD(1), XLOAD(1)})
+        Assert.Equal(0.0001!, Resistivity)
+        Assert.Equal("test dipole", PROBLEMDESC.Trim())
+    End Sub
+End Class
