@@ -79,7 +79,7 @@ Friend Class FOOTING
             ' Both files are deleted after a run, so the next load of this form falls back to the
             ' default values.
             Kill(TF)
-            TF = UserDir & "ZFOOT.in"
+            TF = UserDir & "ZFOOT.IN"
             Kill(TF)
         Else
             Msg = "Footing impedance is not correctly calculated."

@@ -191,6 +191,7 @@ Partial Module MINDISPL
 						PTemp = (CR(I) * CR(I) + CI(I) * CI(I)) * SegResist / 2.0
 						PowerResistLoss(F) = PowerResistLoss(F) + PTemp
 					Next I
+					Resistivity = 0 ' borrowed by the loop above: left set, it would load all wires
 				End If
 			Next F
 			FileClose(13)

@@ -149,7 +149,7 @@ Friend Class NumCir
                 M = EVAL(TEXTINITIAL)
             End If
 
-            If M > MCIR Then
+            If M > CirTotal Then
                 Msg = "Circuit number cannot be greater than " & Str(CirTotal) & "!"
                 MessageBox.Show(Msg, MERR)
                 M = EVAL(TEXTINITIAL)

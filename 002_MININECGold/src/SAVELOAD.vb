@@ -471,7 +471,7 @@ Path:
           If FILEEXISTS(MINIMULTIFILE & ".DNE") Then
             RunString = ChrW(34) & DIRNAME & PgmNearfld & ChrW(34) & " " & ChrW(34) & MINIMULTIFILE & ChrW(34)
             PrintLine(2, "CLS")
-            Print(2, RunString)
+            PrintLine(2, RunString)
           End If
           If FILEEXISTS(MINIMULTIFILE & ".DP") Then
             RunString = ChrW(34) & DIRNAME & PgmPattern & ChrW(34) & " " & ChrW(34) & MINIMULTIFILE & ChrW(34)
@@ -1388,8 +1388,8 @@ LoadPort: 'read ports for current or voltage
           PROBLEMDESC = lineread
           I1 = I1 + 1
         Else
-          ' Lines after the first are joined with vbCrLf & vbLf.
-          PROBLEMDESC = PROBLEMDESC & vbCrLf & vbLf & lineread
+          ' Lines after the first are joined with vbCrLf, as the text box gives them.
+          PROBLEMDESC = PROBLEMDESC & vbCrLf & lineread
         End If
       Loop Until EOF(11)
 

@@ -13,14 +13,15 @@ Friend Class Structure_Scale
         m = EVAL(Trim(txtSYMMETRY(0).Text))
 
 		For B = 1 To NN
-			' With CoorType 1 two coordinate rows are scaled; otherwise only row 1.
+			' Rectangular points scale in all three rows; otherwise row 2 is an angle and stays.
 			Select Case CoorType
-				Case 1
+				Case 0
 					DN(1, B) = m * DN(1, B)
 					DN(2, B) = m * DN(2, B)
 				Case Else
 					DN(1, B) = m * DN(1, B)
 			End Select
+			DN(3, B) = m * DN(3, B)
 		Next B
 
 		For B = 1 To NW

@@ -20,7 +20,7 @@ Module Fixture
 
     ''' <summary>A half-wave dipole along z (0.5 m, radius 1 mm, 20 segments) fed at its centre pulse 10 with 1 V, at 285 MHz.</summary>
     Public Sub Dipole()
-        NN = 2 : NW = 1
+        NN = 2 : NW = 1 : Array.Clear(DN, 0, DN.Length)
         DN(3, 1) = -0.25 : DN(3, 2) = 0.25
         ND(1, 1) = 1 : ND(2, 1) = 2 : NS(1) = 20 : A(1) = 0.001 : CAP(0, 1) = 1 : CAP(1, 1) = 1
         NIFREQ = 1 : NFREQ = 1 : LFREQ(1) = 285 : NSFREQ(1) = 1

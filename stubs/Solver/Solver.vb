@@ -96,11 +96,11 @@ Module Solver
                     SRC(I) = Complex.FromPolarCoordinates(MAG, PH * PI / 180) : STYPE(I) = I2()
                     If STYPE(I) = 1 Then CSRC.Add(I)
                 Next
-                If TOWERS Then      ' towers: sources 1 V, 0 deg voltage sources as MINILOAD sets
+                If TOWERS Then      ' towers: voltage sources as given (SYNTHESIS installs the drive voltages)
                     NTOWERS = I2() : ReDim FPORT(NTOWERS)
                     Dim SUM As Single = 0
                     For I = 1 To NTOWERS
-                        If I <= NSOURCE Then SRC(I) = 1 : STYPE(I) = 0 : CSRC.Remove(I)
+                        If I <= NSOURCE Then STYPE(I) = 0 : CSRC.Remove(I)
                         FPORT(I) = I2() : SUM += F4() : F4()
                     Next
                     If SUM = 0 Then NTOWERS = 0
