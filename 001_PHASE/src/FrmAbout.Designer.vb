@@ -102,7 +102,7 @@
 		'
 		Me.AcceptButton = Me.cmdOK
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.CancelButton = Me.cmdOK
 		Me.ClientSize = New System.Drawing.Size(453, 155)

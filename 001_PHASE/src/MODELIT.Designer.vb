@@ -247,7 +247,7 @@ Partial Class MODELIT
 		Me.Command1.Text = "&Close"
 		Me.Command1.UseVisualStyleBackColor = False
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 18.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Menu
 		Me.ClientSize = New System.Drawing.Size(785, 579)
 		Me.Controls.Add(Me.Command2)

@@ -309,7 +309,7 @@ Partial Class PRxParametric
 		Me._Label1_0.TabIndex = 13
 		Me._Label1_0.Text = "Dependent variable"
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(447, 340)
 		Me.Controls.Add(Command1)

@@ -84,4 +84,20 @@ Public Class FormsTests
         Assert.Equal(5, ParRxCombo3)
         Assert.Equal(50.0!, ParRx3)
     End Sub
+
+    <Fact>
+    Public Sub WithNoProjectOpenASecondSweepReplacesTheReport()
+        FILENAME = ""           ' the report is then ".TXT", a hidden file beside the program
+        IO.File.Delete(".TXT")  ' the first sweep writes it anew, the second has to replace it
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}    ' would close the calculation's error message
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        Dim sweep As New PRxParametric()
+        sweep.Show()
+        sweep.Command1.PerformClick()
+        sweep.Text1(0).Text = "20"
+        sweep.Command1.PerformClick()
+        ok.Dispose()
+        sweep.Close()
+        Assert.Matches("(?m)^20 +\d+", IO.File.ReadAllText(".TXT"))
+    End Sub
 End Class

@@ -64,7 +64,7 @@ Me.ComboBox1.TabIndex = 1
 'ColorMapNew
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.SystemColors.Window
 Me.ClientSize = New System.Drawing.Size(268, 186)
 Me.Controls.Add(Me.ComboBox1)

@@ -74,7 +74,7 @@ Me.TextBox1.TabIndex = 27
 'Delete_Working
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(10!, 19!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.SystemColors.Window
 Me.ClientSize = New System.Drawing.Size(402, 227)
 Me.ControlBox = False

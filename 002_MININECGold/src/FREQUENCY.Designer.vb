@@ -323,7 +323,7 @@
         'FREQUENCY
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(450, 329)
         Me.Controls.Add(Me.STEPTYPE)

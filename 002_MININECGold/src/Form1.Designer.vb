@@ -36,7 +36,7 @@ Partial Class Form1
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(593, 501)
         Me.Controls.Add(Me.Pe3do1)
         Me.KeyPreview = True

@@ -377,7 +377,7 @@
         'GROUND
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(550, 438)
         Me.Controls.Add(Me.CMDBoundary)

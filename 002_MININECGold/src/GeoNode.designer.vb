@@ -52,7 +52,7 @@
 		Me.Label1.TabIndex = 1
 		Me.Label1.Text = "Port  Wire          X                              Y                              Z        "
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(512, 538)
 		Me.ControlBox = False

@@ -353,7 +353,7 @@ Partial Class LOADS
         'LOADS
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(667, 370)
         Me.Controls.Add(Me._txtINPUT_5)

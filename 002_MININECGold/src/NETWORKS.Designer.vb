@@ -328,7 +328,7 @@ Partial Class NETWORKS
 		Me.Label0.Size = New System.Drawing.Size(481, 17)
 		Me.Label0.TabIndex = 16
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(745, 419)
 		Me.Controls.Add(Me.Command7)

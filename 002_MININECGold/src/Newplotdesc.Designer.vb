@@ -457,7 +457,7 @@ Partial Class Newplotdesc
 		'Newplotdesc
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 18.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(1117, 509)
 		Me.ControlBox = False

@@ -60,6 +60,11 @@ Friend Class PARENT_Renamed
 		
 	End Sub
 	
+	Private Sub PARENT_MdiChildActivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.MdiChildActivate
+		' Mono raises no Activated on an MDI child: run the active child's own handler, which takes the pick from the side lists.
+		If Not ActiveMdiChild Is Nothing Then GetType(System.Windows.Forms.Form).GetMethod("OnActivated", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(ActiveMdiChild, New Object() {eventArgs})
+	End Sub
+	
 	Private Sub PARENT_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Me.Text = MINITITLE
 		Me.KeyPreview = True

@@ -314,7 +314,7 @@ Partial Class PATTERN
 		'PATTERN
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 16.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(283, 270)
 		Me.Controls.Add(Me.coordinate)

@@ -37,7 +37,7 @@ Partial Class PolarGraph
         'PolarGraph
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(780, 697)
         Me.Controls.Add(Me.Pepso1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

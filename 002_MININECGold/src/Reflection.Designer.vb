@@ -131,7 +131,7 @@
         'Reflection
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 19.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(231, 149)
         Me.Controls.Add(Me._Option1_0)

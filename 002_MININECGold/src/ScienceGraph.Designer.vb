@@ -38,7 +38,7 @@ Partial Class ScienceGraph
         'ScienceGraph
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(704, 521)
         Me.Controls.Add(Me.Pesgo1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

@@ -421,7 +421,7 @@ Partial Class TFORM
 		'TFORM
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.ClientSize = New System.Drawing.Size(487, 245)
 		Me.Controls.Add(Me.Label4)

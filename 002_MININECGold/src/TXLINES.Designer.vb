@@ -237,7 +237,7 @@ Me.LabelList.RightToLeft = System.Windows.Forms.RightToLeft.No
 Me.LabelList.Size = New System.Drawing.Size(393, 17)
 Me.LabelList.TabIndex = 12
 Me.AutoScaleDimensions = New System.Drawing.SizeF(10!, 19!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.SystemColors.Window
 Me.ClientSize = New System.Drawing.Size(493, 476)
 Me.Controls.Add(Me.Command7)

@@ -154,7 +154,7 @@ Partial Class VSWRCalc
         'VSWRCalc
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 19.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(232, 196)
         Me.Controls.Add(Me._txtSYMMETRY_1)

@@ -63,7 +63,7 @@ Partial Class currentNode
         'currentNode
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(13.0!, 26.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(470, 592)
         Me.ControlBox = False

@@ -78,7 +78,7 @@ Partial Friend Class mbpe
 		If i < 3 Then
 			Msg = "There are insufficient samples!"
 			MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
-			Me.Close()
+			Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close)) ' closed once Load and Show are done: Mono fails on a Close inside Load
 		End If
 
 		CLEAR_PLOT()
