@@ -131,7 +131,7 @@ Friend Class PRxParametric
             Else
                 PrintLine(3, " ")
                 TEMP = z3
-                z3 = TEMP * (PRxFreqLow / PRxFreqHigh) 'spacing increases as freq. raised
+                z3 = TEMP * (PRxFreqLowSave / PRxFreqHighSave) 'spacing increases as freq. raised
                 PrintLine(3, "Superdirectivity spacing = " & NSTR(z3, 1) & " wavelengths")
             End If
             PrintLine(3, Combo1.Items(Combo1.SelectedIndex).ToString)

@@ -78,7 +78,6 @@ Module SAVELOAD
             If Right(FILENAME, 4) <> FDESIG Then
                 StrReturn = FILENAME & FDESIG
                 FILENAME = StrReturn
-                FILENAME = Left(FILENAME, Len(FILENAME) - 4)
                 Msg = FILENAME
             End If
             FILENAME = Left(FILENAME, Len(FILENAME) - 4)

@@ -77,4 +77,13 @@ Public Class ReceiveTests
         Assert.Equal(9.54, Val(Row.Groups(2).Value), 2)
         Assert.Equal(0.51, Val(Row.Groups(3).Value), 2)
     End Sub
+
+    <Fact>
+    Public Sub PRxParametricGivesTheSuperdirectivitySpacingOfTheHeadersBand()
+        ParRxCombo2 = 1 : ParRx0 = 2 : ParRx1 = 1 : ParRx2 = 3     ' low frequency swept 2 to 4 GHz
+        Dim P As New PRxParametric
+        P.Show()
+        ' 1 / (1 + sin 50) * 2 / 18
+        Assert.Equal(0.0629152, Value(Compute(P, P.Command1), "^Superdirectivity spacing = (\S+)"), 6)
+    End Sub
 End Class

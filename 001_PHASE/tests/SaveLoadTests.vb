@@ -16,4 +16,23 @@ Public Class SaveLoadTests
         Assert.Equal(7.0!, ParRx5)
         Assert.Equal(3.0!, NumArray)
     End Sub
+
+    <Fact>
+    Public Sub SaveAsKeepsAChosenNameThatLacksTheExtension()
+        Start()
+        Dim chosen = IO.Path.Combine(IO.Path.GetTempPath(), "phase_case.b")
+        IO.File.Delete(chosen & ".dpa")
+        ' The name is typed into the dialog and Save pressed by a timer, as a user would.
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}
+        AddHandler ok.Tick, Sub()
+                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                    f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = chosen
+                                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                Next
+                            End Sub
+        SaveFileDialog()
+        ok.Dispose()
+        Assert.Equal(chosen, FILENAME)
+        Assert.True(IO.File.Exists(chosen & ".dpa"))
+    End Sub
 End Class

@@ -15,7 +15,6 @@ Friend Class Delete_Working
         Kill(DirTemp & "*.CR*")
         Kill(DirTemp & "*.DB*")
         Kill(DirTemp & "*.DE*")
-        Kill(DirTemp & "*.DN*")
         Kill(DirTemp & "*.DST")
         Kill(DirTemp & "*.EF*")
         Kill(DirTemp & "*.EVT")

@@ -250,8 +250,8 @@ Partial Friend Class LOADS
 			LPORT(N4) = EVAL(TempLine(0))
 			RLOAD(N4) = EVAL(TempLine(1))
 			XLOAD(N4) = EVAL(TempLine(2))
-			DLOAD(N4) = EVAL(TempLine(3))
-			CLOAD(N4) = EVAL(TempLine(4))
+			DLOAD(N4) = EVAL(TempLine(3)) / 1000
+			CLOAD(N4) = EVAL(TempLine(4)) / 1000000.0
 			LCIRCUIT(N4) = EVAL(TempLine(5))
 		Next N1
 	End Sub

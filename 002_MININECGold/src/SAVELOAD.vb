@@ -825,10 +825,11 @@ Path:
 
     NLOADS = 0        'no passive loads defined
     ICIR = 0          'start with no circuit definitions
-    For I1 = 1 To MCIR
+    For I1 = 1 To CirTotal
       NCOM(I1) = 0
       NLO(I1) = 0
     Next I1
+    CirTotal = 0
     Resistivity = 0.0# 'ground material has infinite conductivity as default
     Inductance = 0.0# 'start with no wire inductance between segments
     WLoad = 0         'no wire losses

@@ -258,6 +258,8 @@ Friend Class VSOURCE
                 stype(J) = 0
             Next J
         End If
+        SOURCEFLAG = 0
+        If NSOURCE > 0 And stype(1) = 1 Then SOURCEFLAG = 1 'as MINILOAD marks a current source
     End Sub
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
         VOLT3D = 0

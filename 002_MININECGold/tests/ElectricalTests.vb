@@ -84,4 +84,19 @@ Public Class ElectricalTests
         Dim a = ND(1, I), b = ND(2, I)
         Return Math.Sqrt((DN(1, b) - DN(1, a)) ^ 2 + (DN(2, b) - DN(2, a)) ^ 2 + (DN(3, b) - DN(3, a)) ^ 2)
     End Function
+
+    <Fact>
+    Public Sub ALoadsInductanceInMHAndCapacitanceInUFAreStoredInHAndF()
+        Dipole()
+        Dim form As New LOADS()
+        form.Show()
+        form._txtINPUT_0.Text = "5" : form._txtINPUT_3.Text = "1" : form._txtINPUT_4.Text = "2"
+        form.Command1.PerformClick()
+        form.Command4.PerformClick()
+        Assert.Equal({0.001!, 0.000002!}, {DLOAD(1), CLOAD(1)})
+        form = New LOADS()                           ' reopened, the list shows what was typed
+        form.Show()
+        Assert.Equal({"1", "2"}, {form._txtINPUT_3.Text, form._txtINPUT_4.Text})
+        form.Command7.PerformClick()
+    End Sub
 End Class

@@ -30,4 +30,23 @@ Public Class SaveLoadTests
         Assert.Equal(0.0001!, Resistivity)
         Assert.Equal("test dipole", PROBLEMDESC.Trim())
     End Sub
+
+    <Fact>
+    Public Sub DeletingTheWorkingFilesKeepsTheProblemDescriptionFiles()
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "mn_17")).FullName
+        FILENAME = folder & "\dw"             ' joined as the program joins it, so the form finds the folder
+        Dipole()
+        MINISAVE()
+        Dim form As New Delete_Working()
+        form.Show()
+        form.Command1.PerformClick()
+        Assert.All({".DGE", ".DCO", ".DNE", ".DP"}, Sub(ext) Assert.True(IO.File.Exists(FILENAME & ext), ext))
+    End Sub
+
+    <Fact>
+    Public Sub FileNewForgetsThePassiveCircuits()
+        CirTotal = 2 : NCOM(2) = 3 : NLO(2) = 1       ' as a model with two circuits leaves them
+        Global.MININEC_Gold.My.MyProject.Forms.PARENT_Renamed.mnuNew_Click(Nothing, EventArgs.Empty)
+        Assert.Equal({0S, 0S, 0S}, {CirTotal, NCOM(2), NLO(2)})
+    End Sub
 End Class

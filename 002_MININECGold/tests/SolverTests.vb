@@ -29,8 +29,11 @@ Public Class SolverTests
     <Fact>
     Public Sub ACurrentSourceDrivesItsCurrentAndItsVoltageGivesTheSameImpedance()
         Dipole()
-        stype(1) = 1 : MAG(1) = 0.01 : PHASE(1) = 30
-        SOURCEFLAG = 1      ' as MINILOAD sets it for a model with a current source
+        Dim form As New VSOURCE()          ' the source made a current source on the screen
+        form.Show()
+        form.SOURCETYPE.PerformClick() : form._txtINPUT_2.Text = "0.01" : form._txtINPUT_3.Text = "30"
+        form.Command2.PerformClick() : form.Command4.PerformClick()
+        Assert.Equal(1S, SOURCEFLAG)        ' as MINILOAD sets it: the results read the source's voltage from .VI
         Solve()
         Assert.True(IO.File.Exists(FILENAME & ".VI"))
         DISTYPE = 1 : ADMITTANCE()
