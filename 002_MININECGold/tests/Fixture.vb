@@ -30,8 +30,8 @@ Module Fixture
         SEGMENTATION()
     End Sub
 
-    ''' <summary>Saves the model and runs Computation options > OK with every job checked, as a user would.</summary>
-    Public Sub Solve()
+    ''' <summary>Saves the model and runs Computation options > OK with every job checked, as a user would (Solution matrix files if <paramref name="matrixFiles"/>).</summary>
+    Public Sub Solve(Optional matrixFiles As Boolean = False)
         MINISAVE()
         For Each old In IO.Directory.GetFiles(IO.Path.GetDirectoryName(FILENAME), IO.Path.GetFileName(FILENAME) & ".CR*")
             IO.File.Delete(old)
@@ -39,6 +39,7 @@ Module Fixture
         Dim run As New frmRUN()
         run.Show()
         run.ELECTRIC.Checked = True : run.RADIATION.Checked = True
+        run.matrix.Checked = matrixFiles
         run.Command1_Click(run.Command1, EventArgs.Empty)
         run.Close()
     End Sub

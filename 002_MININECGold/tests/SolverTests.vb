@@ -58,4 +58,26 @@ Public Class SolverTests
         Assert.InRange(shown(2), 0, 0.000001)       ' NEC-2's line is lossless
         Assert.Equal(shown(0), PowerInput(1), 0.000001)
     End Sub
+
+    <Fact>
+    Public Sub SolutionMatrixFilesHoldTheSymmetricImpedanceMatrixOfAllPulses()
+        Dipole()
+        Solve(matrixFiles:=True)
+        Assert.Equal(2S, MatrixFlag)
+        Dim lines = IO.File.ReadAllLines(FILENAME & ".ZM")
+        Assert.Equal(19S, NP)     ' 20 segments, 19 pulses: a 19 x 19 matrix
+        Assert.Equal(2 + NP * NP, lines.Length)
+        Assert.Equal({"285", "0"}, {lines(0), lines.Last()})
+        Dim z = lines.Skip(1).Take(NP * NP).Select(Function(l) l.Split(","c).Select(Function(v) Val(v)).ToArray()).ToDictionary(Function(r) (CInt(r(0)), CInt(r(1))), Function(r) New Numerics.Complex(r(2), r(3)))
+        ' symmetric to NEC-2's reciprocity: 3% of the largest term at the stretched free-end pulses
+        Dim largest = z.Values.Max(Function(v) v.Magnitude)
+        Assert.All(z, Sub(e) Assert.InRange((e.Value - z((e.Key.Item2, e.Key.Item1))).Magnitude, 0, 0.05 * largest))
+        DISTYPE = 1 : ADMITTANCE()      ' CR, CI: the .CR currents of 1 V at pulse 10; Z times them gives that back
+        For i = 1 To NP
+            Dim v = Enumerable.Range(1, NP).Aggregate(Numerics.Complex.Zero, Function(sum, j) sum + z((i, j)) * New Numerics.Complex(CR(j), CI(j)))
+            Assert.Equal(If(i = 10, 1.0, 0.0), v.Real, 3) : Assert.Equal(0.0, v.Imaginary, 3)
+        Next
+        Global.MININEC_Gold.My.MyProject.Forms.frmTABDISPLAY.ListResults()
+        Assert.Contains("solution matrix", Global.MININEC_Gold.My.MyProject.Forms.frmTABDISPLAY.List1.Items.Cast(Of String)())
+    End Sub
 End Class

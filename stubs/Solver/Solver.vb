@@ -7,7 +7,9 @@
 '   current: FILENAME.CR pulse currents (per frequency, and per plane-wave incidence: zenith outer,
 '            azimuth fastest), .VI voltages across the current sources, .NET source currents and
 '            network power, .CP short-circuit Y between the coupling ports, .AS tower moment and
-'            admittance matrices, .ZM (matrix flag: not available here), .TIM run time;
+'            admittance matrices, .ZM (matrix flag) the impedance matrix between all pulses: per
+'            frequency one line i, j, Re, Im of Z(i,j) for each pair, row i slowest (the inverse
+'            of the short-circuit admittances a unit voltage at each pulse gives), .TIM run time;
 '   NearFld: FILENAME.NE, .NH over the .DNE grid (x slowest, z fastest);
 '   pattern: FILENAME.P, r*E over the .DP angles (theta fastest) from the .CR currents.
 ' Every per-frequency file ends with a lone 0. Currents and near fields come from Debian's NEC-2
@@ -348,25 +350,26 @@ Module Solver
         BLOCKS = New List(Of Complex())
         Dim WT(EXC.Count - 1) As Complex
         If PlaneWave Then
-            For K = 0 To EXC.Count - 1
+            For K = 0 To EXC.Count - 1 - UNITS.Count
                 WT = New Complex(EXC.Count - 1) {} : WT(K) = PWMAG : BLOCKS.Add(WT)
             Next
             Return SOLVE
         End If
         ' current sources: Y * VC = I - I(voltage sources), Y(a, b) = current at port a for 1 V at b
-        Dim N = CSRC.Count, M(N - 1, N - 1), B(N - 1) As Complex
+        Dim N = CSRC.Count, M(N - 1, N - 1), B(N - 1, 0) As Complex
         For J = 0 To N - 1
-            B(J) = SRC(CSRC(J)) - If(MAINRUN = 1, CUR(0)(VPORT(CSRC(J))), 0)
+            B(J, 0) = SRC(CSRC(J)) - If(MAINRUN = 1, CUR(0)(VPORT(CSRC(J))), 0)
             For K = 0 To N - 1 : M(J, K) = CUR(MAINRUN + UNITS.IndexOf(VPORT(CSRC(K))))(VPORT(CSRC(J))) : Next
         Next
-        VC = GAUSS(M, B)
+        VC = GAUSS(M, B).Cast(Of Complex).ToArray()
         If MAINRUN = 1 Then WT(0) = 1
         For K = 0 To N - 1 : WT(MAINRUN + UNITS.IndexOf(VPORT(CSRC(K)))) += VC(K) : Next
         BLOCKS.Add(WT)
     End Function
 
-    Function GAUSS(M(,) As Complex, B() As Complex) As Complex()
-        Dim N = B.Length
+    ' Solves M * X = B for every column of B (both overwritten; B returns X).
+    Function GAUSS(M(,) As Complex, B(,) As Complex) As Complex(,)
+        Dim N = M.GetLength(0), R = B.GetUpperBound(1)
         For K = 0 To N - 1
             Dim P = K
             For I = K + 1 To N - 1
@@ -375,16 +378,20 @@ Module Solver
             For J = 0 To N - 1
                 Dim TM = M(K, J) : M(K, J) = M(P, J) : M(P, J) = TM
             Next
-            Dim TB = B(K) : B(K) = B(P) : B(P) = TB
+            For J = 0 To R
+                Dim TB = B(K, J) : B(K, J) = B(P, J) : B(P, J) = TB
+            Next
             For I = K + 1 To N - 1
                 Dim FA = M(I, K) / M(K, K)
                 For J = K To N - 1 : M(I, J) -= FA * M(K, J) : Next
-                B(I) -= FA * B(K)
+                For J = 0 To R : B(I, J) -= FA * B(K, J) : Next
             Next
         Next
         For K = N - 1 To 0 Step -1
-            For J = K + 1 To N - 1 : B(K) -= M(K, J) * B(J) : Next
-            B(K) /= M(K, K)
+            For Q = 0 To R
+                For J = K + 1 To N - 1 : B(K, Q) -= M(K, J) * B(J, Q) : Next
+                B(K, Q) /= M(K, K)
+            Next
         Next
         Return B
     End Function
@@ -401,7 +408,8 @@ Module Solver
         Dim UNITS = UNITPORTS()
         Dim CP As Boolean = CPORT1 > 0 And CPORT2 > 0 And CPORT1 <> CPORT2 And CPORT1 <= NP And CPORT2 <= NP And Not PlaneWave
         Dim NET As Boolean = NetPort.GetUpperBound(0) + TxPort.GetUpperBound(0) > 0
-        For Each P In If(CP, {CPORT1, CPORT2}, New Short() {}).Concat(FPORT.Skip(1).Take(NTOWERS))
+        Dim ALLP = Enumerable.Range(1, If(MatrixFlag, NP, 0)).Select(Function(K) CShort(K))
+        For Each P In If(CP, {CPORT1, CPORT2}, New Short() {}).Concat(FPORT.Skip(1).Take(NTOWERS)).Concat(ALLP)
             If Not UNITS.Contains(P) Then UNITS.Add(P)
         Next
         FileOpen(1, FN & ".CR", OpenMode.Output)
@@ -409,6 +417,7 @@ Module Solver
         If NET Then FileOpen(3, FN & ".NET", OpenMode.Output)
         If CP Then FileOpen(4, FN & ".CP", OpenMode.Output)
         If NTOWERS > 0 Then FileOpen(5, FN & ".AS", OpenMode.Output)
+        If MatrixFlag Then FileOpen(6, FN & ".ZM", OpenMode.Output)
         For Each F In FREQ
             Dim O = SOLVE(F, {"XQ"}, UNITS, BLOCKS)
             For Each WT In BLOCKS
@@ -456,17 +465,25 @@ Module Solver
                     For I = 1 To NTOWERS : WriteLine(5, IJ(FPORT(I)).Real, IJ(FPORT(I)).Imaginary) : Next
                 Next
             End If
+            If MatrixFlag Then      ' Z = Y^-1, Y(i, j) = current at pulse i for 1 V at pulse j
+                Dim YM(NP - 1, NP - 1), ZM(NP - 1, NP - 1) As Complex
+                For J = 0 To NP - 1
+                    ZM(J, J) = 1
+                    Dim IJ = CUR(CUR.Count - UNITS.Count + UNITS.IndexOf(J + 1))
+                    For I = 0 To NP - 1 : YM(I, J) = IJ(I + 1) : Next
+                Next
+                GAUSS(YM, ZM)
+                WriteLine(6, CDbl(F))
+                For I = 0 To NP - 1
+                    For J = 0 To NP - 1 : WriteLine(6, I + 1, J + 1, ZM(I, J).Real, ZM(I, J).Imaginary) : Next
+                Next
+            End If
         Next
         WriteLine(1, 0)
         If NET Then WriteLine(3, 0)
         If CP Then WriteLine(4, 0)
-        FileClose(1, 2, 3, 4, 5)
-        If MatrixFlag Then
-            FileOpen(6, FN & ".ZM", OpenMode.Output)
-            PrintLine(6, "The interaction (solution) matrix is not available: this current.exe stand-in")
-            PrintLine(6, "solves the model with nec2c, which does not hand its matrix out.")
-            FileClose(6)
-        End If
+        If MatrixFlag Then WriteLine(6, 0)
+        FileClose(1, 2, 3, 4, 5, 6)
         FileOpen(6, FN & ".TIM", OpenMode.Output)
         PrintLine(6, "COMPUTATION TIME")
         PrintLine(6, "current ports = " & NP & ", frequencies = " & FREQ.Count)
