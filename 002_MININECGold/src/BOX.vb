@@ -90,26 +90,26 @@ Friend Class BOX
 		Dim rdelx, rdely, Px, Py, Pz As Single
 		Dim EdgeX, EdgeY As Single
 		
-		' The four plate corners are held in DN columns k1 to k4, going (0,0), (0,W), (L,W), (L,0)
+		' The four plate corners are held in DN columns k1 to k4, going (0,0), (L,0), (L,W), (0,W)
 		' from the offset, all at height Bheight.
-		k1 = 1
-		k2 = 2
-		k3 = 3
-		k4 = 4
-		DN(1, 1) = XoffSet
-		DN(2, 1) = YOFFSET
-		DN(3, 1) = Bheight
-		DN(1, 2) = XoffSet
-		DN(2, 2) = YOFFSET + BWidth
-		DN(3, 2) = Bheight
+		k1 = NN + 1
+		k2 = NN + 2
+		k3 = NN + 3
+		k4 = NN + 4
+		DN(1, k1) = XoffSet
+		DN(2, k1) = YOFFSET
+		DN(3, k1) = Bheight
+		DN(1, k2) = XoffSet + BLength
+		DN(2, k2) = YOFFSET
+		DN(3, k2) = Bheight
 		
-		DN(1, 3) = XoffSet + BLength
-		DN(2, 3) = YOFFSET + BWidth
-		DN(3, 3) = Bheight
+		DN(1, k3) = XoffSet + BLength
+		DN(2, k3) = YOFFSET + BWidth
+		DN(3, k3) = Bheight
 		
-		DN(1, 4) = XoffSet + BLength
-		DN(2, 4) = YOFFSET
-		DN(3, 4) = Bheight
+		DN(1, k4) = XoffSet
+		DN(2, k4) = YOFFSET + BWidth
+		DN(3, k4) = Bheight
 		
 		' Wire count: 2*nLength*nWidth + nLength + nWidth. For example, 2 x 3 cells give 12 + 2 +
 		' 3 = 17. The total with NW must stay within 4000.
@@ -159,7 +159,7 @@ Friend Class BOX
 				DKK1 = (DLD + DLE + DKK) / 2
 				Rta = Sqrt(DKK1 * (DKK1 - DLD) * (DKK1 - DLE) * (DKK1 - DKK))
 				Rtb = Delta + Rta
-				' The k1-k2 and k4-k3 edges, which run along y, are split into nLength steps. Each
+				' The k1-k2 and k4-k3 edges, which run along x, are split into nLength steps. Each
 				' rung between them is split into nWidth steps below.
 				DSS = DSS / nLength
 				RS = RS / nLength

@@ -110,3 +110,26 @@ Public Class GeometryTests
         Assert.Equal({0.02!, 0.2!}, {GEOWARN(1), GEOERROR(1)})
     End Sub
 End Class
+
+''' <summary>Issue 19: Canonical structure mesh, flat plate (BOX.PlateMesh).</summary>
+Public Class PlateMeshTests
+    Public Sub New()
+        Start()
+    End Sub
+
+    <Fact>
+    Public Sub APlateAfterAWireKeepsItsPointsAndHasCellsOfLengthByWidth()
+        Dipole()                                     ' a wire on points 1 and 2, (0, 0, -0.25) to (0, 0, 0.25)
+        Dim main = Global.MININEC_Gold.My.MyProject.Forms.PARENT_Renamed
+        main.mnubox_Click()
+        Dim form = Global.MININEC_Gold.My.MyProject.Forms.BOX
+        form.Combo1.SelectedIndex = 3                ' flat plate
+        form._txtINPUT_0.Text = "2" : form._txtINPUT_1.Text = "1" : form._txtINPUT_2.Text = ".5"   ' length, width, height
+        form._txtINPUT_8.Text = "2" : form._txtINPUT_9.Text = "1"                                 ' cells along the length and the width
+        form.Command4.PerformClick()
+        ' 3 x 2 points after the 2, and 2*2*1 + 2 + 1 = 7 wires of 1 m: radius = 2 m² / (2*pi * 7 m).
+        Assert.Equal({8S, 8S}, {NN, NW})
+        Assert.Equal({-0.25!, 0.5!, 1.0!, 0.0!, 2.0!, 1.0!}, {DN(3, 1), DN(3, 3), DN(1, 5), DN(2, 5), DN(1, 8), DN(2, 8)})
+        Assert.Equal(2 / (2 * Math.PI * 7), A(8), 5)
+    End Sub
+End Class
