@@ -9,7 +9,8 @@
 '            network power, .CP short-circuit Y between the coupling ports, .AS tower moment and
 '            admittance matrices, .ZM (matrix flag) the impedance matrix between all pulses: per
 '            frequency one line i, j, Re, Im of Z(i,j) for each pair, row i slowest (the inverse
-'            of the short-circuit admittances a unit voltage at each pulse gives), .TIM run time;
+'            of the short-circuit admittances a unit voltage at each pulse gives; reciprocal as far as
+'            nec2c's point matching is: a few per cent off at a free end's stretched pulse), .TIM run time;
 '   NearFld: FILENAME.NE, .NH over the .DNE grid (x slowest, z fastest);
 '   pattern: FILENAME.P, r*E over the .DP angles (theta fastest) from the .CR currents.
 ' Every per-frequency file ends with a lone 0. Currents and near fields come from Debian's NEC-2
