@@ -111,7 +111,7 @@ Public Class GeometryTests
     End Sub
 End Class
 
-''' <summary>Issue 19: Canonical structure mesh, flat plate (BOX.PlateMesh).</summary>
+''' <summary>Canonical structure mesh, flat plate (BOX.PlateMesh).</summary>
 Public Class PlateMeshTests
     Public Sub New()
         Start()
