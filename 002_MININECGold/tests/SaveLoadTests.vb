@@ -37,10 +37,13 @@ Public Class SaveLoadTests
         FILENAME = folder & "\dw"             ' joined as the program joins it, so the form finds the folder
         Dipole()
         MINISAVE()
+        Dim chart = GetType(Gigasoft.ProEssentials.Pesgo).Assembly.Location   ' a model saved beside the program
+        IO.File.Copy(chart, IO.Path.Combine(folder, IO.Path.GetFileName(chart)), True)
         Dim form As New Delete_Working()
         form.Show()
         form.Command1.PerformClick()
         Assert.All({".DGE", ".DCO", ".DNE", ".DP"}, Sub(ext) Assert.True(IO.File.Exists(FILENAME & ext), ext))
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, IO.Path.GetFileName(chart))))
     End Sub
 
     <Fact>
