@@ -28,6 +28,12 @@ Partial Friend Class FrmAbout
         Me.cmdOK.Font = FS
     End Sub
 
+    Private Sub FrmAbout_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As Image = Me.picIcon.Image
+        Me.picIcon.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
+
     Private Sub PicIcon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picIcon.Click
         Dim S1 As String
         S1 = "This version of " & GLOBAL_Renamed.MINITITLE & Chr(13)
