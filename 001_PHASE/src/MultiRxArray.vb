@@ -80,6 +80,10 @@ B1:
         LowFreq = COMPUTE.EVAL(txtFIELD(0).Text)
         HighFreq = COMPUTE.EVAL(txtFIELD(1).Text)
         NumArray = COMPUTE.EVAL(txtFIELD(2).Text)
+        If NumArray < 1 Then
+            MessageBox.Show("Number of Arrays must be at least 1", MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         ' The swap keeps BW positive when the two frequencies were entered in reverse order.
         If HighFreq < LowFreq Then
             X = HighFreq
@@ -110,7 +114,8 @@ B1:
         Exit Sub
 Error_Renamed: 
         If Err.Number = 53 Then
-            idProg = Shell(WWordPad & " " & FileName, AppWinStyle.MaximizedFocus, True)
+            Msg = "Error in " & MERR & Chr(13) & ErrorToString(Err.Number) & Chr(13) & FileName
+            MessageBox.Show(Msg, MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
             Exit Sub
         Else
             Msg = "Error in " & MERR & Chr(13) & ErrorToString(Err.Number)
