@@ -34,6 +34,7 @@ Friend Class PARENT_Renamed
         If FILEEXISTS(Minifile) Then
 			' The ini holds two lines: the last project path, then the text application. The read
 			' order must match the write order below.
+			DM = ""
 			FileOpen(1, Minifile, OpenMode.Input)
 			Input(1, DM)
             Input(1, WWordPad)
@@ -53,14 +54,17 @@ Friend Class PARENT_Renamed
             FindForm.Text = MINITITLE & " [NO FILE LOADED]"
 
 			' The first line is written blank so the next start finds no project to load.
+			Err.Clear()
 			FileOpen(1, DIRNAME & "PHASE GOLD.ini", OpenMode.Output)
 			PrintLine(1, FILENAME)
 			PrintLine(1, WWordPad)
 			FileClose(1)
-            Msg = WWordPad & " is the default text application!" & vbNewLine
-            Msg = Msg & "Text application can be changed buy editing the last line of" & vbNewLine
-            Msg = Msg & "     " & Minifile
-            MessageBox.Show(Msg, "TEXT APPLICATION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If Err.Number = 0 Then
+                Msg = WWordPad & " is the default text application!" & vbNewLine
+                Msg = Msg & "Text application can be changed buy editing the last line of" & vbNewLine
+                Msg = Msg & "     " & Minifile
+                MessageBox.Show(Msg, "TEXT APPLICATION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
             INITIALIZE()
 		End If
         ' Closes file 1 again in case an error skipped the FileClose(1) above.
