@@ -105,6 +105,7 @@ Inherits System.Windows.Forms.Form
         ' from overwriting the user's edit.
         If GAUGE > 0 Then
             txtField(3).Text = Nstr(GAUGE, 1)
+            WRADIUS = GAUGE
             GAUGE = 0
         End If
     End Sub
@@ -289,7 +290,7 @@ Inherits System.Windows.Forms.Form
                 Case 0 ' first angle
                     ' An angle above SANGLE, or above 360, reverts to the text held before
                     ' editing.
-                    If RESPONSE > SANGLE Then
+                    If RESPONSE >= SANGLE Then
                         Msg = "First end angle must be less than second end angle!"
                         MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         RESPONSE = EVAL(TEXTINITIAL)
