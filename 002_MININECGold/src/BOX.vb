@@ -86,7 +86,7 @@ Friend Class BOX
 		Dim DX, DY, dz, DL4, DK1, DK, DLA, DLB, DLC As Single
 		Dim DX4, DY4, DZ4, DLD, DKK, DKK1, DLE As Single
 		Dim Numx, Numy As Short
-		Dim maxn As Short
+		Dim maxn As Integer
 		Dim rdelx, rdely, Px, Py, Pz As Single
 		Dim EdgeX, EdgeY As Single
 		
@@ -277,7 +277,8 @@ Friend Class BOX
 		Dim i4(), i1(), i2(), i3(), XIN(), YIN() As Short
 		Dim IBLK, np, Numx, Numy, NumXm As Short
 		Dim XL, YL, HL As Single
-		Dim maxn, NUM As Short
+		Dim maxn As Integer
+		Dim NUM As Short
 		Dim num0, num1 As Short
 		Dim k, m, m1 As Short
 		ReDim txtINPUT(10)
@@ -940,6 +941,8 @@ OUT__Renamed:
 				Select Case KeyAscii
 					Case Asc("0") To Asc("9") 'numbers
 					Case Asc("e"), Asc("E"), Asc("."), Asc("+"), Asc("-"), &H8S
+					Case Else
+						KeyAscii = 0 'not a number
 				End Select
 		End Select
 		KeyDone = 1
@@ -1015,6 +1018,7 @@ OUT__Renamed:
 							MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 							temp = EVAL(TEXTINITIAL)
 						End If
+						txtINPUT(index).Text = NSTR(temp, 1)
 					Else
 						If temp <= 0 Then
 							Msg = "Value must be greater than zero!"
