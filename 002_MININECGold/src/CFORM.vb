@@ -162,7 +162,7 @@ Partial Friend Class CFORM
                 End If
             End If
 		Next i
-		NN = N
+		NN = N - 1
 		DIRTY = 1
 		Me.Close()
 		GeoNode.Close()
