@@ -7,6 +7,7 @@ Friend Class ColorMapNew
     Private Sub ColorMap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ControlBox = False
+        KeyPreview = True
         Text = "COLOR PALETTE"
 
         Command1.Font = FSLarge
