@@ -41,9 +41,8 @@ Friend Class FOOTING
             ' Frequencies are multiplied by the factor for the current FreqType before being
             ' written.
             Nres = LFREQ(nf) * FREQCHANGE(FreqType)
-            ' When TFREQ is nonzero, Nimp keeps the value from an earlier frequency, or zero on
-            ' the first pass.
-            If TFREQ(nf) = 0 Then Nimp = SFREQ(nf) * FREQCHANGE(FreqType)
+            ' When TFREQ is nonzero, the step is a ratio and is written without the unit factor.
+            If TFREQ(nf) = 0 Then Nimp = SFREQ(nf) * FREQCHANGE(FreqType) Else Nimp = SFREQ(nf)
 
             PrintLine(11, Nres, Nimp, NSFREQ(nf), TFREQ(nf))
         Next nf
@@ -65,6 +64,8 @@ Friend Class FOOTING
 
         TF = UserDir & "ZFOOT.OUT" ' output file
         If FILEEXISTS(TF) = True Then ' display the output file
+            On Error Resume Next
+            Err.Clear()
             IdProg = Shell(WWordPad & " " & Chr(34) & TF & Chr(34), AppWinStyle.MaximizedFocus)
             If Err.Number > 0 Then ' try again to launch wordpad
                 Err.Clear()
@@ -74,6 +75,7 @@ Friend Class FOOTING
                 ' before it is deleted below.
                 System.Threading.Thread.Sleep(1000)
             End If
+            On Error GoTo 0
         End If
         If FILEEXISTS(TF) = True Then
             ' Both files are deleted after a run, so the next load of this form falls back to the
