@@ -64,14 +64,14 @@ Friend Class FREQUENCY
             NumItems = (.Items.Count)
             Dim total As Short = 0
             For i = 0 To NumItems - 1
-                .SelectedIndex = i
+                .ClearSelected() : .SelectedIndex = i
                 listtext = .Items(i)
                 v = Mid(listtext, 29, 8)
                 ' Characters 29 to 36 hold the count column. The sum over all rows plus the new
                 ' count must stay at or below 200.
                 total += MINDISPL.EVAL(v)
             Next
-            total += MINDISPL.EVAL(txtINPUT(2).Text)
+            total += MINDISPL.EVAL(Mid(TempList, 29, 8))
             If total > 200 Then
                 Msg = "The number of frequencies exceeds the maximum of " & Str(200S) & " !"
                 MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -84,7 +84,7 @@ Friend Class FREQUENCY
             Ilast = .Items.Count - 1
             'Prevent a duplicate list entry
             For i = 0 To Ilast
-                .SelectedIndex = i
+                .ClearSelected() : .SelectedIndex = i
                 item = .Items(i)
                 ' Rows are compared as whole formatted strings, so "100" and "100.0" count as
                 ' different entries.
@@ -94,7 +94,7 @@ Friend Class FREQUENCY
                     Exit Sub
                 End If
             Next
-            .Items.Insert(Index, TempList) : .SelectedIndex = Index
+            .Items.Insert(Index, TempList) : .ClearSelected() : .SelectedIndex = Index
             Dim first As String = Str(Index + 1) ' + 1 = to make it 1-relative
             Dim total_items As String = Str(.Items.Count)
             NUMINDEX.Text = "Frequency " & first & " of " & total_items
@@ -117,18 +117,18 @@ Friend Class FREQUENCY
             Dim listtext As String
             NumItems = (.Items.Count)
             Index = .SelectedIndex + 1
+            If Index = 0 Then Exit Sub
             Dim total As Short = 0, x As Short
             Dim i As Integer
             Dim item As String
             For i = 0 To NumItems - 1
-                If Index <> i Then
-                    .SelectedIndex = i
+                If Index - 1 <> i Then
                     item = .Items(i)
                     x = Mid(item, 29, 8)
                     total += MINDISPL.EVAL(CStr(CInt(x)))
                 End If
             Next
-            total += MINDISPL.EVAL(txtINPUT(2).Text)
+            total += MINDISPL.EVAL(Mid(TempList, 29, 8))
             If total > 200 Then
                 Msg = "The number of frequencies exceeds the maximum of " & Str(200S) & " !"
                 MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -138,7 +138,6 @@ Friend Class FREQUENCY
             If NumItems > 1 Then
                 Ilast = NumItems - 1
                 For i = 0 To Ilast
-                    .SelectedIndex = i
                     listtext = .Items(i)
                     ' CompareMethod.Text ignores case, so "linear" matches "Linear".
                     LastNum = StrComp(listtext, TempList, CompareMethod.Text)
@@ -173,7 +172,7 @@ Friend Class FREQUENCY
             ' unchanged by RemoveAt.
             For Index = NumItems To 0 Step -1
                 If .GetSelected(Index) Then
-                    .Items.RemoveAt(Index) 'remove only the selected entry
+                    .Items.RemoveAt(Index) : LastItem = Index 'remove only the selected entry
                 End If
             Next
             NumItems = .Items.Count
@@ -381,7 +380,7 @@ Begin: IChange = True
 
     Private Sub STEPTYPE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles STEPTYPE.Click
         ' Apply treats only "Linear" as linear stepping.
-        If STEPTYPE.Text = "Multiplicative" Then 'Toggle between Linear And Multiplicative.
+        If Trim(STEPTYPE.Text) = "Multiplicative" Then 'Toggle between Linear And Multiplicative.
             STEPTYPE.Text = "Linear"
             Label1(2).Text = "Increment"
         Else
