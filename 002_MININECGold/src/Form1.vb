@@ -485,10 +485,11 @@ ErrorHandler:
                     Pe3do1.PeData.Z(K, 2) = -99999.0#
                     ' DAT3 gets the same ScaleMaxY factor as the limits, so the band comparisons
                     ' below use the same units.
-                    DAT3(K) = PDATA(PD2, K + 1) * ScaleMaxY              ' SCALE FOR LEGEND LIMITS
+                    DAT3(K) = PDATA(PD2, (CURVE(1) - 1) * ChargeTotal + K + 1) * ScaleMaxY              ' SCALE FOR LEGEND LIMITS
                 End If
             Next K0
         Next K
+        If DISTYPE = 4 Then PD2 = PD2 - 5
 
         ' The data x range drives chart Z, y drives X and z drives Y, matching how the points were
         ' loaded.
@@ -830,7 +831,7 @@ ErrorHandler:
                     If VSECTOR(M) = 1 Then
                         LABK = LABK + 1
                         KK = VPORT(M)
-                        K = M - 1
+                        K = LABK - 1
                         MM = 2 * W(KK) - 1 + KK
                         Pe3do1.PeAnnotation.Graph.X(K) = y(MM)
                         Pe3do1.PeAnnotation.Graph.Y(K) = Z(MM)
@@ -944,11 +945,11 @@ ErrorHandler:
                     If SourceLoadNodeDisplay = 1 Then SourceLoadNodeDisplay = 0
                     If WireNumDisplay = 1 Then WireNumDisplay = 0
                 End If
-                Pe3do1.PeConfigure.PrepareImages = True
-                Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                 ' Only the geometry chart reads these flags. In the other charts the flag changes
                 ' but nothing is redrawn.
                 If nChart = 650 Then
+                    Pe3do1.PeConfigure.PrepareImages = True
+                    Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                     GeometryDisplay()
                 End If
             Case Keys.E                                                    ' TOGGLE SOURCE AND LOAD NODE LOCATIONS
@@ -959,9 +960,9 @@ ErrorHandler:
                     If CurrentNodeDisplay = 1 Then CurrentNodeDisplay = 0
                     If WireNumDisplay = 1 Then WireNumDisplay = 0
                 End If
-                Pe3do1.PeConfigure.PrepareImages = True
-                Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                 If nChart = 650 Then
+                    Pe3do1.PeConfigure.PrepareImages = True
+                    Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                     GeometryDisplay()
                 End If
             Case Keys.W                                                    ' TOGGLE WIRE NUMBER DISPLAY
@@ -972,9 +973,9 @@ ErrorHandler:
                     If CurrentNodeDisplay = 1 Then CurrentNodeDisplay = 0
                     If SourceLoadNodeDisplay = 1 Then SourceLoadNodeDisplay = 0
                 End If
-                Pe3do1.PeConfigure.PrepareImages = True
-                Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                 If nChart = 650 Then
+                    Pe3do1.PeConfigure.PrepareImages = True
+                    Pe3do1.PeFunction.Reset()       '   TELL SYSTEM TO RE-PLOT GRAPH
                     GeometryDisplay()
                 End If
             Case Keys.R                                                    ' REDRAW GRAPH
