@@ -23,6 +23,7 @@ Friend Class GROUND
     ''' </summary>
     Dim FirstKey, KeyDone, NUMTEMP As Short
     Dim Temp(5) As String
+    Dim ApplyFailed As Boolean
 
     ''' <summary>
     ''' Cycles linear -&gt; relative linear -&gt; circular -&gt; relative circular -&gt; linear. Any
@@ -47,7 +48,7 @@ Friend Class GROUND
         If (e.Alt And e.KeyCode = Keys.A) Then
             ApplyCommand1()
         ElseIf (e.Alt And e.KeyCode = Keys.M) Then
-            ApplyCOMMAND2()
+            If List1.Items.Count > 0 Then ApplyCOMMAND2()
         ElseIf (e.Alt And e.KeyCode = Keys.D) Then
             ApplyCommand3()
         ElseIf e.KeyCode = Keys.Escape Then
@@ -170,7 +171,7 @@ Friend Class GROUND
 
             NUMINDEX.Text = ""
             LABEL(5).Text = "Number of radials"
-            LABEL(6).Text = "Radius of radials (meters)"
+            If DimType < 4 Then LABEL(6).Text = "Radius of radials" & " (" & FU(DimType) & ")" Else LABEL(6).Text = "Radius of radials (meters)"
 
         End If
     End Sub
@@ -217,11 +218,11 @@ Friend Class GROUND
     Private Sub GROUND_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         txtINPUT = New TextBox() {_txtINPUT_0, _txtINPUT_1, _txtINPUT_2, _txtINPUT_3, _txtINPUT_4, _txtINPUT_5}
 
-        ' Runs on every activation, so it overwrites any unapplied dielectric and conductivity the
-        ' user typed.
+        ' A pick from the ground list is copied in once, so a later activation keeps what the user typed.
         If GDiel > 0 Then
             txtINPUT(0).Text = NSTR(GDiel, 1)
             txtINPUT(1).Text = NSTR(GCon, 1)
+            GDiel = 0
         End If
 
     End Sub
@@ -233,6 +234,7 @@ Friend Class GROUND
 
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         Apply()
+        If ApplyFailed Then Exit Sub
         Me.Close()
         currentNode.Close()
     End Sub
@@ -241,6 +243,7 @@ Friend Class GROUND
         Dim NMNEW, I, J As Short
         Dim HP, K As Single
         Dim A, Ä As String
+        ApplyFailed = False
         txtINPUT = New TextBox() {_txtINPUT_0, _txtINPUT_1, _txtINPUT_2, _txtINPUT_3, _txtINPUT_4, _txtINPUT_5}
 
 ' Each removal shifts the indices, so the scan starts again from the top and NM is reloaded. This
@@ -291,10 +294,12 @@ Restart:
                         MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ' Exiting here leaves entries 1..NMNEW already overwritten. NR, RR and
                         ' BoundaryType are not stored, and the title is not changed.
+                        ApplyFailed = True
                         Exit Sub
                     ElseIf K < H(NMNEW) Then
                         Msg = "The media height must be in ascending order!"
                         MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        ApplyFailed = True
                         Exit Sub
                     End If
                     NMNEW = NMNEW + 1
@@ -381,9 +386,9 @@ Restart:
             LABEL(I).BackColor = fnBack
         Next I
 
-        LABEL(3).Text = "Distance" & " (" & FU(0) & ")"
-        LABEL(4).Text = "Height" & " (" & FU(0) & ")"
-        LABEL(6).Text = "Radius of radials" & " (" & FU(0) & ")"
+        LABEL(3).Text = "Distance" & " (" & FU(DimType) & ")"
+        LABEL(4).Text = "Height" & " (" & FU(DimType) & ")"
+        If DimType < 4 Then LABEL(6).Text = "Radius of radials" & " (" & FU(DimType) & ")" Else LABEL(6).Text = "Radius of radials (meters)"
 
         For I = 0 To 5
             txtINPUT(I).Font = FS
