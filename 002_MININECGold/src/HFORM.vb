@@ -85,7 +85,7 @@ Partial Friend Class HFORM
             End If
         Else
             'ARITHMETIC SPIRAL
-            ALPH = Abs(ERadius - SRadius) / DIAM
+            ALPH = (ERadius - SRadius) / DIAM
         End If
         C5 = (SRadius + ERadius) / 2
         ' Length of a circular spiral at the mean radius. It sets the target length per wire
@@ -261,6 +261,7 @@ errorhandler:
 		' overwrite later edits.
 		If GAUGE > 0 Then
 			txtFIELD(3).Text = NSTR(GAUGE, 1)
+			WRADIUS = GAUGE
 			GAUGE = 0 'reset variable
 		End If
 	End Sub
