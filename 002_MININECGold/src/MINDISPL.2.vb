@@ -39,7 +39,7 @@ Partial Module MINDISPL
             ' One plot row is stored per printed density: every current term plus two end
             ' terms per wire, for every frequency. Example: NFREQ = 2, NP = 10, NW = 2 gives
             ' 28 rows; row 0 is never written because JTAT is advanced before each store.
-            ITA = NFREQ * (NP + 2 * NW)
+            ITA = NFREQ * ITNUM * (NP + 2 * NW)
             ReDim PDATA(10, ITA)
         End If
         IPZ = 1
@@ -128,6 +128,7 @@ AA:
         Dim BX2 As Short = 1
         ' 3 dimension section iteration
         For ISEC As Short = 1 To ICENDP
+            CTH = Cos(2.0! * PI * (ISEC - 1) / NSECTOR) : STH = Sin(2.0! * PI * (ISEC - 1) / NSECTOR)
             ' handle all of the charge terms
             For I1 = 1 To NP
                 ' Each sector holds NP current pairs, real then imaginary, in term order.
