@@ -275,7 +275,7 @@ Err_Renamed:
 
         If (DISPLAYTYPE = 2) Then
 
-            PNUMB = (NP * NFREQ)
+            PNUMB = (NP * NFREQ * PLMAGT)
             ReDim PDATA(7, PNUMB)
 
         End If
