@@ -56,7 +56,7 @@ Partial Module MINDISPL
 		' OpenMode.Output replaces any earlier summary file of the same name.
 		FileOpen(3, FILENAME & ".DST", OpenMode.Output)
 
-		Msg = FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+		Msg = FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
 		PrintLine(3, Msg)
 		PrintLine(3, "")
 
@@ -70,7 +70,7 @@ Partial Module MINDISPL
 				If no >= 400 Then
 					If str1 = " " Then
 						no = 0
-						Print(3, str1)
+						PrintLine(3, "")
 					Else
 						Print(3, str1)
 					End If
