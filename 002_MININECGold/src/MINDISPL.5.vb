@@ -230,17 +230,17 @@ Partial Module MINDISPL
                 by = pz * ax - px * az
                 bz = px * ay - py * ax
                 ' length is the magnitude of the cross product. It is near zero for parallel
-                ' pairs, and those pairs, collinear ones included, skip both tests below.
+                ' pairs, and those pairs, collinear ones included, skip the displacement test.
                 length = CSng(Math.Sqrt(bx * bx + by * by + bz * bz))
 
                 'unlikely to have exactly 0 so smaller value is substituted
-                If Math.Abs(length) < 0.000001 Then GoTo OpLimit 'if parallel, GOTO OpLimit
+                If Math.Abs(length) < 0.000001 Then GoTo Overlap 'if parallel, GOTO Overlap
 
-                'dot product of line differences
-                m = px * ax
-                n = py * ay
-                q1 = pz * az
-                Va = m * m + n * n + q1 * q1
+                'dot product of the offset between the lines with the cross product
+                m = X3 - X1
+                n = Y3 - Y1
+                q1 = Z3 - Z1
+                Va = m * bx + n * by + q1 * bz
 
                 ' d1 is the quantity compared with m3. A pair is reported when d1 is below the
                 ' threshold m3.
@@ -251,6 +251,7 @@ Partial Module MINDISPL
                     PrintLine(5, "    wires " & CStr(index1) & " and " & CStr(index2) & " displacement = " & Str(d1))
                 End If
 
+Overlap:
                 'determine side lengths of the quadilateral formed by the end points of the two comparable segments 1 and 2
                 px = X2 - X1
                 py = Y2 - Y1
@@ -288,11 +289,11 @@ Partial Module MINDISPL
                 'test to see if triangle exists
                 'Answers the question, can you form a triangle out of the proposed segments
                 '5 sided quadilateral with 2 sides formed by segments
-                If aLen > cLen And aLen > fLen Then
+                If aLen >= cLen And aLen >= fLen Then
                     DisDiff = Math.Abs(aLen - (cLen + fLen))
-                ElseIf cLen > aLen And cLen > fLen Then
+                ElseIf cLen >= aLen And cLen >= fLen Then
                     DisDiff = Math.Abs(cLen - (aLen + fLen))
-                ElseIf fLen > aLen And fLen > cLen Then
+                ElseIf fLen >= aLen And fLen >= cLen Then
                     DisDiff = Math.Abs(fLen - (aLen + cLen))
                 End If
                 If DisDiff < m3 Then n1 = 1
@@ -303,11 +304,11 @@ Partial Module MINDISPL
                 If n1 = 1 Then
                     ' cLen, bLen and eLen are the sides of the triangle formed by points 1, 3 and
                     ' 4. This checks whether point 1 lies near the line of wire 2.
-                    If cLen > bLen And cLen > eLen Then
+                    If cLen >= bLen And cLen >= eLen Then
                         DisDiff = Math.Abs(cLen - (bLen + eLen))
-                    ElseIf bLen > cLen And bLen > eLen Then
+                    ElseIf bLen >= cLen And bLen >= eLen Then
                         DisDiff = Math.Abs(bLen - (cLen + eLen))
-                    ElseIf eLen > cLen And eLen > bLen Then
+                    ElseIf eLen >= cLen And eLen >= bLen Then
                         DisDiff = Math.Abs(eLen - (cLen + bLen))
                     End If
                     If DisDiff >= m3 Then n1 = 0
@@ -503,11 +504,11 @@ OpLimit:
                     d3 = CSng(d2 / d4)
                     If d3 > GEOERROR(4) Then
                         num_error = 1
-                        PrintLine(5, "    wires " & CStr(index2) & " junction at geometry point " & _
+                        PrintLine(5, "    wires " & CStr(lMAX) & " and " & CStr(lMIN) & " junction at geometry point " & _
                         CStr(index2) & " - error " & d3)
                     ElseIf d3 > GEOWARN(4) Then
                         num_error = 1
-                        PrintLine(5, "    wires " & CStr(index2) & " junction at geometry point " & _
+                        PrintLine(5, "    wires " & CStr(lMAX) & " and " & CStr(lMIN) & " junction at geometry point " & _
                         CStr(index2) & " - warning " & d3)
                     End If
                 End If
@@ -541,11 +542,11 @@ OpLimit:
                     'RadToRad 
                     d3 = CSng(d2 / d4)
                     If d3 > GEOERROR(5) Then
-                        PrintLine(5, "    wires " & CStr(index2) & " junction at geometry point " & _
+                        PrintLine(5, "    wires " & CStr(lMAX) & " and " & CStr(lMIN) & " junction at geometry point " & _
                         CStr(index2) & " - error " & d3)
                         num_error = 1
                     ElseIf d3 > GEOWARN(5) Then
-                        PrintLine(5, "    wires " & CStr(index2) & " junction at geometry point " & _
+                        PrintLine(5, "    wires " & CStr(lMAX) & " and " & CStr(lMIN) & " junction at geometry point " & _
                         CStr(index2) & " - warning " & d3)
                         num_error = 1
                     End If
