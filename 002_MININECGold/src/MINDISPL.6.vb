@@ -69,7 +69,7 @@ Partial Module MINDISPL
             CT = " RMS"
         End If
         If SumFlag = 0 Then
-            Msg = FILENAME & vbCrLf & DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+            Msg = FILENAME & vbCrLf & DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
             PrintLine(3, Msg)
             PrintLine(3, "")
         End If
@@ -87,7 +87,7 @@ Partial Module MINDISPL
         PrintLine(3, CT)
         K = 0
         ' Grid points per frequency; a 3 by 4 by 5 grid gives 60.
-        ns = NNEAR(1) * NNEAR(2) * NNEAR(3)
+        ns = CLng(NNEAR(1)) * NNEAR(2) * NNEAR(3)
         If DISPLAYTYPE = 2 Then
             PNUMB = NFREQ * ns    'PNUMB=# of plot points        
             ' Rows 0 to 9 hold the three coordinates, four magnitudes and three phases. Columns
