@@ -61,10 +61,8 @@ Partial Module MINDISPL
         End If
         Dim Temp As String
         Temp = "Radial distance (meters) = " & NSTR(PATTERNRADIAL, 5)
-        ' RADIALI is set only for source excitation.
-        If PLMAG = 0.0# Then
-            RADIALI = PATTERNRADIAL
-        End If
+        ' RADIALI is set for both source and plane-wave excitation.
+        RADIALI = PATTERNRADIAL
         FieldType = ""
         If DISTYPE = 10 Then
             If EFFSCALE = 0 Then FieldScale = "POWER " Else FieldScale = "DIRECTIVE "
@@ -393,7 +391,7 @@ LABEND2:
         POWLEVEL0 = 1.0#
         ' Every watt figure is scaled to the requested power level, so 10 W requested over 2 W
         ' computed multiplies them by 5. Efficiency is a ratio and stays unchanged.
-        If POWERLEVEL > 0.0# Then POWLEVEL0 = POWERLEVEL / PowerInput(N10)
+        If POWERLEVEL > 0.0# And PowerInput(N10) > 0.0# Then POWLEVEL0 = POWERLEVEL / PowerInput(N10)
         OutLine = "   total input power     = " & NSTR(PowerInput(N10) * POWLEVEL0, 3) & " watts"
         PrintLine(3, OutLine)
         OutLine = "   passive load loss     = " & NSTR(PowerLoss(N10) * POWLEVEL0, 3) & " watts"
