@@ -10,12 +10,13 @@ Partial Module MINDISPL
         Dim NP, src As Short, temp As Short
         Dim temp3, temp4 As String
         Dim RTEMP, MAXPHI, MINPHI, MAXRHO, MINRHO, MAXRCT As Single
-        Dim MINRCT, RHO, PHI, RCT As Single
-        Dim RA2, RB2, RC2 As Single
+        Dim MINRCT, PHI, RCT As Single
+        Dim RHO As Double
+        Dim RA2, RB2 As Single, RC2 As Double
         Dim MAXZ, MINZ, MAXA, MINA, MAXR, MINR, IA, RS, T As Single
         Dim RCYL(), ZCYL(), RCTSAVE() As Single
         Dim PHIZ() As Single
-        Dim PNT() As Single
+        Dim PNT() As Double
         Dim TEMP2(), SWAPTEMP() As Short
         Dim X1, X2, Y1, Y2, Z1, Z2, Y As Single
         Dim Temp1 As String
@@ -598,10 +599,12 @@ ADMITERR:
         PNUMB = 0
         Erase PDATA
         FileClose()
-        '  KILLS ADMITTANCE FILE DUE TO ERROR
+        '  KILLS REPORT FILES OF THE CURRENT MODE DUE TO ERROR
         path = FILENAME & ".AAT"
-        ' Only the .AAT report is deleted here.
+        If DISTYPE = 1 Then path = FILENAME & ".ZZT"
+        ' Only the report files of the current mode are deleted here.
         If FILEEXISTS(path) Then Kill(path)
+        If DISTYPE = 1 AndAlso FILEEXISTS(FILENAME & ".ZZ") Then Kill(FILENAME & ".ZZ")
         'End of display admittance
     End Sub
 
