@@ -65,7 +65,7 @@ Friend Class MPORT
 				Next xP
 			Next xFreq
 			' Leaves a blank line between the blocks of each current port.
-			Print(3, "")
+			PrintLine(3, "")
 		Next xCurP
 		FileClose(3)
 		Exit Sub
@@ -217,6 +217,7 @@ Fault:
 		MultiPort()
 		
 		If FILEEXISTS(XFILE) = True Then
+			On Error Resume Next
 			IdProg = Shell(WWordPad & " """ & XFILE & """", AppWinStyle.MaximizedFocus,  , )
 			If Err.Number > 0 Then
 				Err.Clear()
@@ -405,6 +406,7 @@ Fault:
 		Dim KeyCode As Short = eventArgs.KeyCode
 		
 		Dim i As Short
+		On Error Resume Next ' we dont care if files don't exist!
 		
 		If KeyCode = System.Windows.Forms.Keys.Escape Then
 			For i = 1 To List1.Items.Count
