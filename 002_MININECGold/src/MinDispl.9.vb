@@ -78,7 +78,7 @@ Partial Module MINDISPL
             If Err.Number > 0 Then Call Err.Clear() : Call ApplicationChange(1) Else Threading.Thread.Sleep(1000)
         End If
         ' The table file is removed after it is shown, so the next call writes it afresh.
-        If FILEEXISTS(viewFile) = -1 Then Call Kill(viewFile)
+        If FILEEXISTS(viewFile) = -1 AndAlso viewFile <> FILENAME + ".ZM" Then Call Kill(viewFile)
     End Sub
 
 
@@ -217,7 +217,7 @@ MomentError:
         MessageBox.Show(Msg, "Current Moments", MessageBoxButtons.OK, MessageBoxIcon.Error)
         WK = 0 : ERROR1 = 1 : PNUMB = 0 : PDATA = Nothing
         FileClose()
-        tFile = FILENAME + ".CMT" : If FILEEXISTS(tFile) Then Call Kill(tFile)
+        tFile = FILENAME + ".TCM" : If FILEEXISTS(tFile) Then Call Kill(tFile)
     End Sub
 
 End Module
