@@ -34,7 +34,7 @@ Friend Class NEARFIELD
 		IK = EVAL(txtFIELD(8).Text) 'number of points z
 		' Asks for confirmation when the grid is a single point. Answering No leaves the form open
 		' with nothing saved.
-		If II * IJ * IK = 1 Then
+		If CLng(II) * IJ * IK = 1 Then
 			MSG = "Only one near field point will be calculated!"
 			MSG = MSG & vbCrLf & "    Continue?"
 			RESPONSE = System.Windows.Forms.MessageBox.Show(MSG, MERR, System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
