@@ -165,10 +165,10 @@ Friend Class NETWORKS
 		Dim I As Short
 		Dim TestSUM, R1, Xa, XX, AA1 As Single
 		TestSUM = 0.0!
-		' The test uses the signed sum of the six admittances. Values that cancel out, such as 0.5
-		' and -0.5, also count as empty.
+		' The test uses the sum of the absolute values of the six admittances, so only a network
+		' whose values are all zero counts as empty.
 		For I = 2 To 7
-			TestSUM = TestSUM + EVAL(txtINPUT(I).Text)
+			TestSUM = TestSUM + System.Math.Abs(EVAL(txtINPUT(I).Text))
 		Next I
 		
 		If System.Math.Abs(TestSUM) < 0.0000000001 Then
@@ -327,7 +327,45 @@ Friend Class NETWORKS
 		End If
 		If N > 0 Then
 			Dim II As Short
+			Dim NP1, NP2 As Single
 			II = 0S
+			' Every row is checked before any stored network is written.
+			ApplyCheckFlag = 1
+			For I = N - 1 To 0 Step -1
+				TEMP = List1.Items(I)
+				II = I + 1
+				NP1 = EVAL(Trim(Mid(TEMP, 1, 8)))
+				NP2 = EVAL(Trim(Mid(TEMP, 9, 8)))
+				TestSUM = System.Math.Abs(EVAL(Trim(Mid(TEMP, 17, 12)))) + System.Math.Abs(EVAL(Trim(Mid(TEMP, 29, 12)))) + System.Math.Abs(EVAL(Trim(Mid(TEMP, 41, 12)))) + System.Math.Abs(EVAL(Trim(Mid(TEMP, 53, 12)))) + System.Math.Abs(EVAL(Trim(Mid(TEMP, 65, 12)))) + System.Math.Abs(EVAL(Trim(Mid(TEMP, 77, 12))))
+				If System.Math.Abs(TestSUM) < 0.0000000001 Then
+					Msg = "Network " & Str(II) & " has no values for admittances." & vbCrLf
+					Msg = Msg & "This network needs to be changed!"
+					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+					Exit Sub
+				End If
+				If NP1 > NP2 Then
+					Msg = "Port #1 has to be at a lower current port than Port #2!" & vbCrLf
+					Msg = Msg & "Network " & Str(II) & "needs to be changed!"
+					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+					Exit Sub
+				End If
+				If NP1 = NP2 Then
+					Msg = "Two-port network ports cannot be the same!" & vbCrLf
+					Msg = Msg & "Network " & Str(II) & "needs to be changed!"
+					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+					Exit Sub
+				End If
+				If EnvType <> 0 Then
+					' Same grounded-port rule as ApplyCheck, applied to each stored row.
+					If Z(EVAL(CStr(NP1))) = 0.0! And Z(EVAL(CStr(NP2))) = 0.0! Then
+						Msg = "Both ports of a 2-port network cannot be grounded." & vbCrLf
+						Msg = Msg & "Network " & Str(II) & "needs to be changed!"
+						MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+						Exit Sub
+					End If
+				End If
+			Next I
+			ApplyCheckFlag = 0
 			For I = N - 1 To 0 Step -1
 				TEMP = List1.Items(I)
 				II = I + 1
@@ -339,44 +377,18 @@ Friend Class NETWORKS
 				Y12I(II) = EVAL(Trim(Mid(TEMP, 53, 12)))
 				Y22R(II) = EVAL(Trim(Mid(TEMP, 65, 12)))
 				Y22I(II) = EVAL(Trim(Mid(TEMP, 77, 12)))
-				TestSUM = Y11R(II) + Y11I(II) + Y12R(II) + Y12I(II) + Y22R(II) + Y22I(II)
-				If System.Math.Abs(TestSUM) < 0.0000000001 Then
-					Msg = "Network " & Str(I) & " has no values for admittances." & vbCrLf
-					Msg = Msg & "This network needs to be changed!"
-					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
-					Exit Sub
-				End If
-				If NetPort1(II) > NetPort2(II) Then
-					Msg = "Port #1 has to be at a lower current port than Port #2!" & vbCrLf
-					Msg = Msg & "Network " & Str(I) & "needs to be changed!"
-					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
-					Exit Sub
-				End If
-				If NetPort1(II) = NetPort2(II) Then
-					Msg = "Two-port network ports cannot be the same!" & vbCrLf
-					Msg = Msg & "Network " & Str(I) & "needs to be changed!"
-					MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
-					Exit Sub
-				End If
-				If EnvType <> 0 Then
-					' Same grounded-port rule as ApplyCheck, applied to each stored row.
-					If Z(EVAL(CStr(NetPort1(II)))) = 0.0! And Z(EVAL(CStr(NetPort2(II)))) = 0.0! Then
-						Msg = "Both ports of a 2-port network cannot be grounded." & vbCrLf
-						Msg = Msg & "Network " & Str(I) & "needs to be changed!"
-						MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
-						Exit Sub
-					End If
-				End If
 			Next I
 			NNetwork = N
 		End If
 	End Sub
 	
 	''' <summary>
-	''' Saves the list and closes the dialog together with currentNode.
+	''' Saves the list and, when every row is valid, closes the dialog together with currentNode.
 	''' </summary>
 	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+		ApplyCheckFlag = 0
 		Apply()
+		If ApplyCheckFlag = 1 Then Exit Sub
 		Me.Close()
 		currentNode.Close()
 	End Sub
