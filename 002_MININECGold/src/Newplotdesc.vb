@@ -513,7 +513,7 @@ CheckError:
                     ListBox1.Items.Add(NSTR(LFREQ(I), 5) & " " & Trim(FREQUNIT(FreqType)))
                 Next I
                 ListBox1.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
-                ListBox1.SetSelected(List1Selected, True)
+                ListBox1.SelectedIndex = List1Selected
                 Option1(0).Visible = True
                 Option1(0).Checked = True
                 Option1(3).Visible = True
@@ -687,6 +687,7 @@ CheckError:
                     PNUMB = 0
                     Me.Close()
                     My.Forms.PARENT_Renamed.LayoutMdi(System.Windows.Forms.MdiLayout.Cascade)
+                    Exit Sub
                 End If
                 Label2.Visible = True
                 Label2.Text = "azimuth (degrees)"
@@ -751,6 +752,7 @@ CheckError:
                     For I = 0 To 2
                         Option1(I).Visible = True
                     Next I
+                    If PLMAG <> 0 Then Option1(1).Visible = False
                 End If
                 Option1(OptionType).Checked = True
                 ' A 2-D pattern uses one frequency and no axis choice, so the range is hidden.
@@ -1182,7 +1184,7 @@ CheckError:
     Private Sub textbox2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextBox2.Leave
         On Error Resume Next
         Dim B As Single
-        ' This uses the same rules as the first box, including the limit of 30.
+        ' This uses the same rules as the first box, except the limit of 30.
         If KeyDone = 1 Then
             If TextBox2.Text = "" Then
                 TextBox2.Text = TEXTINITIAL
@@ -1195,10 +1197,6 @@ CheckError:
 
                 If B <= 0 Then
                     B = EVAL(TEXTINITIAL)
-                ElseIf B > 30 Then
-                    Msg = "VSWR circle cannot be greater than 30!"
-                    MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    B = 30
                 End If
                 TextBox2.Text = NSTR(B, 1)
             End If
