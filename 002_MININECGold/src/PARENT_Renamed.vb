@@ -585,6 +585,7 @@ L0:
 		If SAVELOAD.FILEEXISTS(TIMEFILE) <> 0 Then
 			' The path is quoted so that names containing spaces reach the text application as a
 			' single argument.
+			On Error Resume Next
 			IDProg = Shell(WWordPad & " " & Chr(34) & TIMEFILE & Chr(34), vbMaximizedFocus)
 			If Err.Number > 0 Then
 				Err.Clear()
