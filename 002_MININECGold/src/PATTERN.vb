@@ -62,7 +62,7 @@ Friend Class PATTERN
 			txtFIELD(5).Text = Str(NPAT(2))
 		Else
 			For I = 1 To NPAT(1)
-				DTHP = (PINIT(1) - (PINCR(1) * (I - 1)))
+				DTHP = (PINIT(1) + (PINCR(1) * (I - 1)))
 				If (DTHP < 0) Then Exit For
 			Next I
 			NPAT(1) = I - 1
@@ -104,6 +104,12 @@ Friend Class PATTERN
 		Me.Close()
 	End Sub
 	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+		If PATTYPE = 1 Then
+			PINIT(1) = (90 - PINIT(1))
+			PINCR(1) = -PINCR(1)
+			PINIT(2) = -PINIT(2)
+			PINCR(2) = -PINCR(2)
+		End If
 		Me.Close()
 	End Sub
 	Private Sub coordinate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles coordinate.Click
@@ -129,6 +135,12 @@ Friend Class PATTERN
 				Case 1
 					LABEL1(6).Text = "ELEVATION (DEG)"
 			End Select
+			PINIT(1) = EVAL(txtFIELD(0).Text)
+			PINCR(1) = EVAL(txtFIELD(1).Text)
+			NPAT(1) = EVAL(txtFIELD(2).Text)
+			PINIT(2) = EVAL(txtFIELD(3).Text)
+			PINCR(2) = EVAL(txtFIELD(4).Text)
+			NPAT(2) = EVAL(txtFIELD(5).Text)
 			
 			PINIT(1) = (90 - PINIT(1))
 			PINCR(1) = -PINCR(1)
@@ -147,7 +159,7 @@ Friend Class PATTERN
 	
 	Private Sub PATTERN_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Short = eventArgs.KeyCode
-		If KeyCode = System.Windows.Forms.Keys.Escape Then Me.Close()
+		If KeyCode = System.Windows.Forms.Keys.Escape Then Command4_Click(Command4, New System.EventArgs())
 	End Sub
 	Private Sub PATTERN_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim D0 As Short
@@ -187,6 +199,8 @@ Friend Class PATTERN
 		Me.Text = MERR
 		
 		If (DimType = 4) And (CoorType = 2) Then PATTYPE = 1
+		If (EnvType = 0) And (PATTYPE = 1) Then _
+			PATTYPE = 0
 		
 		If PATTYPE = 1 Then
 			PINIT(1) = (90 - PINIT(1))
@@ -201,9 +215,6 @@ Friend Class PATTERN
 		txtFIELD(4).Text = Str(PINCR(2))
 		txtFIELD(5).Text = Str(NPAT(2))
 		coordinate.Text = PATCOOR(PATTYPE)
-		
-		If (EnvType = 0) And (PATTYPE = 1) Then _
-			PATTYPE = 0
 		
 		Select Case PATTYPE
 			Case 0
