@@ -88,7 +88,7 @@ Public Class PolarGraph
                         ' In this layout each subset holds PANUM * PZNUM blocks of PNUMB entries,
                         ' and IPWZ and IPWA pick one block.
                         J5 = (PSUR - 1) * (PNUMB * PANUM * PZNUM) _
-                               + (IPWZ - 1) * (PNUMB * PZNUM) + (IPWA - 1) * PNUMB + M
+                               + (IPWZ - 1) * (PNUMB * PANUM) + (IPWA - 1) * PNUMB + M + 1
                     End If
                     ' Only samples whose angle exactly equals PLOTANGLE are kept, because the test
                     ' is on exact equality. J4 counts the kept samples and packs them from point 0
@@ -262,7 +262,7 @@ Public Class PolarGraph
         ' line.
         If NUMPLOT = 1 Then
             [IS] = 3
-            Pepso1.PeString.MultiSubTitles(3) = "frequency = " & LEG(1) & "|"
+            Pepso1.PeString.MultiSubTitles(2) = "frequency = " & LEG(1) & "|"
         End If
 
         ' Change the display margins to give more room for the source
@@ -415,7 +415,7 @@ ErrorHandler:
         ' ADD VSWR Circle labels
         ' ****************************************************
         '
-        Y = Math.Sqrt(2) * (VSWRCircle - 1) / (VSWRCircle + 1)
+        Y = (VSWRCircle - 1) / (VSWRCircle + 1)
 
         ' convert to rectangular
         Z = Y * COSR(135)
