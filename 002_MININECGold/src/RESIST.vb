@@ -4,6 +4,7 @@ Friend Class RESIST
     Inherits System.Windows.Forms.Form
     Private FirstKey As Short
     Private KeyDone As Short
+    Private ShownResistivity As Double
     Private txtFIELD() As System.Windows.Forms.TextBox
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
         txtFIELD = New System.Windows.Forms.TextBox() {_txtFIELD_0, _txtFIELD_1}
@@ -27,7 +28,10 @@ Friend Class RESIST
 	Private Sub RESIST_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         txtFIELD = New System.Windows.Forms.TextBox() {_txtFIELD_0, _txtFIELD_1}
 
-        txtFIELD(0).Text = NSTR(Resistivity, 1)
+        If Resistivity <> ShownResistivity Then
+            txtFIELD(0).Text = NSTR(Resistivity, 1)
+            ShownResistivity = Resistivity
+        End If
 	End Sub
 	Private Sub RESIST_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim KeyCode As Short = eventArgs.KeyCode
@@ -64,6 +68,7 @@ Friend Class RESIST
         MERR = "LOADING ALL WIRES"
         Me.Text = MERR
         txtFIELD(0).Text = NSTR(Resistivity, 1)
+        ShownResistivity = Resistivity
         txtFIELD(1).Text = NSTR(Inductance, 1)
         KeyDone = 0
         FirstKey = 0
