@@ -90,11 +90,13 @@ Public Class ScienceGraph
             Msg = "There are not enough zenith pattern points." + ControlChars.CrLf + "Pattern COUNTOR GRAPH cannot be generated!"
             MessageBox.Show(Msg, "2D PATTERN COUNTOR GRAPH", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
         If (NPAT(2) = 1) Then
             Msg = "There are not enough azimuth pattern points." + ControlChars.CrLf + "Pattern COUNTOR GRAPH cannot be generated!"
             MessageBox.Show(Msg, "2D PATTERN COUNTOR GRAPH", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
 
         Pesgo1.PeData.Subsets = NPAT(1)
@@ -138,6 +140,7 @@ Public Class ScienceGraph
             Msg = "There is no variation in dependent variable." + ControlChars.CrLf + "Pattern graph cannot be generated!"
             MessageBox.Show(Msg, "2D PATTERN COUNTOR GRAPH", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Exit Sub
         End If
 
         ' Floor for the gain plot. If the spread exceeds DynamicRange, the floor is maximum(1) -
@@ -425,9 +428,9 @@ ContourError:         'Proecess Contour Error
                         For i = 0 To NNEAR(3) - 1
                             z = z + 1
                             If (Math.Abs(PDATA(ChosenShift, z) - NVAL1) < AbsCheck) Then
-                                Pesgo1.PeData.X(i, m) = PDATA(0, z)
-                                Pesgo1.PeData.Y(i, m) = PDATA(1, z)
-                                Pesgo1.PeData.Z(i, m) = PDATA(PD2, z)
+                                Pesgo1.PeData.X(m, k) = PDATA(0, z)
+                                Pesgo1.PeData.Y(m, k) = PDATA(1, z)
+                                Pesgo1.PeData.Z(m, k) = PDATA(PD2, z)
                             End If
                         Next i
                     Next m
@@ -435,8 +438,8 @@ ContourError:         'Proecess Contour Error
 
             Case 1
                 For k = 0 To NNEAR(1) - 1
-                    For m = 0 To NNEAR(3) - 1
-                        For i = 0 To NNEAR(2) - 1
+                    For m = 0 To NNEAR(2) - 1
+                        For i = 0 To NNEAR(3) - 1
                             z = z + 1
                             If (Math.Abs(PDATA(ChosenShift, z) - NVAL1) < AbsCheck) Then
                                 Pesgo1.PeData.X(i, k) = PDATA(0, z)
@@ -447,14 +450,14 @@ ContourError:         'Proecess Contour Error
                     Next m
                 Next k
             Case 2
-                For k = 0 To NNEAR(2) - 1
-                    For m = 0 To NNEAR(3) - 1
-                        For i = 0 To NNEAR(1) - 1
+                For k = 0 To NNEAR(1) - 1
+                    For m = 0 To NNEAR(2) - 1
+                        For i = 0 To NNEAR(3) - 1
                             z = z + 1
                             If (Math.Abs(PDATA(ChosenShift, z) - NVAL1) < AbsCheck) Then
-                                Pesgo1.PeData.X(m, k) = PDATA(1, z)
-                                Pesgo1.PeData.Y(m, k) = PDATA(2, z)
-                                Pesgo1.PeData.Z(m, k) = PDATA(PD2, z)
+                                Pesgo1.PeData.X(i, m) = PDATA(1, z)
+                                Pesgo1.PeData.Y(i, m) = PDATA(2, z)
+                                Pesgo1.PeData.Z(i, m) = PDATA(PD2, z)
                             End If
                         Next i
                     Next m
@@ -834,7 +837,7 @@ ContourError:         'Proecess Contour Error
                             Else
                                 'Adds the variable phi to label4
                                 Label4 = "elevation = "
-                                SET1 = 90 - PINIT(1) + (PINCR(1) * (IPWZ - 1))
+                                SET1 = 90 - PINIT(1) - (PINCR(1) * (IPWZ - 1))
                             End If
                     End Select
                     Label1 = MSTR1 + MSTR3 + Label4 + NSTR(SET1, 2) + " deg, "
@@ -935,8 +938,8 @@ ContourError:         'Proecess Contour Error
                         If (PLMAG <> 0) Then 'When plane wave magnitude default value of zero used, only first z represents different zenith/azimuth pair combinations: k=(curve(i)-1)*pnumb+z+1
                             k = (PANUM * PZNUM)
                             k = k * PNUMB 'get size of PDATA array+1
-                            k = PlotStart * (i - 1)
-                            k = PlotStart + (IPWZ * IPWA) * PNUMB - PNUMB + (z + 1) 'point directly to "i-zenith-azimuth" data
+                            PlotStart = k * (CURVE(i) - 1)
+                            k = PlotStart + (IPWZ * IPWA) * PNUMB - PNUMB + (m + 1) 'point directly to "i-zenith-azimuth" data
                         End If
                         ' Current plots use the point number, 1 to PNUMB, as X.
                         Pesgo1.PeData.X(i - 1, m) = m + 1
