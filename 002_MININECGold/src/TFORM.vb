@@ -209,9 +209,9 @@ Friend Class TFORM
 			End If
 		End If
 		
-		' Translation runs only when no rotated copies were requested, so the move fields are
-		' ignored whenever the rotation count is above zero.
-		If ((XMOVE <> 0) Or (YMOVE <> 0) Or (ZMOVE <> 0)) And (NROTATE = 0) Then
+		' Translation runs whenever any move offset is nonzero, including after rotated copies
+		' were added.
+		If (XMOVE <> 0) Or (YMOVE <> 0) Or (ZMOVE <> 0) Then
 			ReDim NNFLAG(NN)
 			NREF = NN
 			NVIEW = NW
