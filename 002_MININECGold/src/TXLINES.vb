@@ -234,7 +234,7 @@ TX20:
 			Temp(0) = Mid(L1, 1, 8)
 			Temp(1) = Mid(L1, 9, 8)
 			Temp(2) = Mid(L1, 17, 14)
-			Temp(3) = Mid(L1, 29, 14)
+			Temp(3) = Mid(L1, 31, 14)
 			K = K + 1
 			TxPort1(K) = EVAL(Temp(0))
 			TxPort2(K) = EVAL(Temp(1))
