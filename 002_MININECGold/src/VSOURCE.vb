@@ -45,7 +45,7 @@ Friend Class VSOURCE
         Dim SAL1 As String
 
         txtINPUT = New TextBox() {_txtINPUT_0, _txtINPUT_1, _txtINPUT_2, _txtINPUT_3}
-        I = List1.SelectedItems.Count
+        I = List1.Items.Count + 1
         If I > NP Then
             Msg = "Number of current port exceeds the maximum of " & Str(NP) & "!"
             MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -304,7 +304,7 @@ Friend Class VSOURCE
         Command7.Font = FS
 
         Command1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Command1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Command2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Command3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Command4.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Command7.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -501,6 +501,8 @@ Friend Class VSOURCE
             If Err.Number > 0 Then
                 Msg = "There is an error in the input!"
                 MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Err.Clear()
+                NEWTEXT = EVAL(TEXTINITIAL)
             End If
             Select Case Index
                 Case 0 To 1
