@@ -31,8 +31,8 @@ Friend Class VSWRCalc
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        ' Errors are ignored here, and Err is not cleared before Shell, so an earlier failure also
-        ' leads to ApplicationChange(1).
+        ' Errors are resumed here. A failure while writing the report shows a message and stops
+        ' before the editor is started.
         On Error Resume Next
 
         Dim I As Short
@@ -96,6 +96,13 @@ Friend Class VSWRCalc
         FileClose(11)
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+
+        If Err.Number > 0 Then
+            Msg = "The report file " & VSFILE & " could not be written!" & Chr(13) & Chr(10) & Err.Description
+            Err.Clear()
+            System.Windows.Forms.MessageBox.Show(Msg, MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
 
         If FILEEXISTS(VSFILE) = True Then
             IdProg = Shell(WWordPad & " " & Chr(34) & VSFILE & Chr(34), AppWinStyle.MaximizedFocus)
