@@ -31,7 +31,7 @@ Friend Class WIRE
 		ElseIf eventSender Is _cmdcap_1 Then 
 			Cnum = 1
 		End If
-		If cmdcap(Cnum).Text = "yes" Then
+		If Trim(cmdcap(Cnum).Text) = "yes" Then
 			cmdcap(Cnum).Text = "no"
 		Else
 			cmdcap(Cnum).Text = "yes"
@@ -47,10 +47,13 @@ Friend Class WIRE
 		ElseIf eventSender Is _cmdcap_1 Then 
 			Cnum = 1
 		End If
-		If cmdcap(Cnum).Text = "yes" Then
-			cmdcap(Cnum).Text = "no"
-		Else
-			cmdcap(Cnum).Text = "yes"
+		' Space and Enter already raise the button's Click, which does the toggle.
+		If KeyAscii <> 32 And KeyAscii <> 13 Then
+			If Trim(cmdcap(Cnum).Text) = "yes" Then
+				cmdcap(Cnum).Text = "no"
+			Else
+				cmdcap(Cnum).Text = "yes"
+			End If
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)
 		If KeyAscii = 0 Then
@@ -217,6 +220,7 @@ Friend Class WIRE
 			Exit Sub
 		End If
 		Temp3 = List1.SelectedIndex
+		If Temp3 < 0 Then Exit Sub
 		' -1 makes ApplyCheck skip the duplicate-geometry scan.
 		ApplyCheckFlag = - 1
 		ApplyCheck()
@@ -307,16 +311,15 @@ Friend Class WIRE
 	
 	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
 		'STORE WIRE PARAMETERS
-		If List1.Items.Count <= 0 Then Exit Sub
 		
-		NP = 0
-		NW = List1.Items.Count
 		Dim I, M, II As Short
 		Dim LSTR As String
 		Dim CK As Short
 		CK = 1
 		
-		If NW > 0 Then
+		If List1.Items.Count > 0 Then
+			NP = 0
+			NW = List1.Items.Count
 			For I = 0 To NW - 1
 				' Each assignment here fires List1_SelectedIndexChanged and reloads the editors.
 				List1.SelectedIndex = I
@@ -336,11 +339,11 @@ Friend Class WIRE
 				'CAP followup
 				CAP(0, M) = 1S
 				CAP(1, M) = 1S
-				If Temp(3) = "yes" Then
+				If Trim(Temp(3)) = "yes" Then
 					CAP(0, M) = 0S
 					CK = 0
 				End If
-				If Temp(4) = "yes" Then
+				If Trim(Temp(4)) = "yes" Then
 					CAP(1, M) = 0S
 					CK = 0
 				End If
@@ -388,6 +391,7 @@ Friend Class WIRE
             Msg = "No wires have been defined!" & Chr(13) & Chr(10) & "Proceed anyway?"
 			Response = MessageBox.Show(Msg, MERR, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 			If Response = DialogResult.Yes Then
+				NP = 0
 				NW = 0
                 Me.Close()
                 currentNode.Close()
@@ -538,9 +542,11 @@ Friend Class WIRE
             ' example, if the product before the divisions is 2998 and GEOWARN(1) is 1, then 2998
             ' / 299.8 + 1 = 11.
             NSEG = L * DimChange(DimType) * MaxFreqSeg * FREQCHANGE(FreqType) / 299.8 / GEOWARN(1) + 1
-            If NSEG > NSEG - 2 * Int(NSEG / 2) Then NSEG = NSEG + 1
+            If NSEG > 2 * Int(NSEG / 2) Then NSEG = NSEG + 1
             txtINPUT(1).Text = NSTR(NSEG, 4)
         End If
+L1:
+        Dim InTail As Boolean = True
         I = List1.Items.Count
         If I > 0 Then
             List1.SetSelected(I - 1, True)
@@ -569,6 +575,7 @@ L0:
         Msg = Msg & "exceed the definition of an integer."
         MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Hand)
         txtINPUT(1).Text = NSTR(2.0!, 4)
+        If Not InTail Then Resume L1
 
     End Sub
 	
