@@ -4,17 +4,16 @@ Friend Class frmRUN
     Inherits System.Windows.Forms.Form
     ' BuildAllRunOptions.frm
     Public Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        ' Any runtime error from here on is skipped and the next statement still runs, so later
-        ' steps happen even if an earlier one fails.
-        On Error Resume Next
+        ' Any runtime error from here on stops the run and is reported, so later steps do not
+        ' happen when an earlier one fails.
+        On Error GoTo RunError
         Dim PDECL As String
         Dim DirPrompt As String
         If ELECTRIC.CheckState = System.Windows.Forms.CheckState.Unchecked And RADIATION.CheckState = System.Windows.Forms.CheckState.Unchecked And CURRENTS.CheckState = System.Windows.Forms.CheckState.Unchecked And matrix.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             Msg = "No Run optons have been selected!"
             MessageBox.Show(Msg, "Run Options", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
-            ' frmRUN_Load clears DIRTY, so this runs only if DIRTY was set again after the dialog
-            ' opened.
+            ' This runs only when the model has unsaved changes.
             If DIRTY = 1 Then
                 MINDISPL.DIAGNOSTIC()
             End If
@@ -88,6 +87,10 @@ Friend Class frmRUN
             ' Wait is True, so this call blocks until the batch window exits.
             IdProg = Shell(PDECL, AppWinStyle.MaximizedFocus, True)
         End If
+        Exit Sub
+RunError:
+        FileClose(9)
+        MessageBox.Show(Err.Description, "Run Options", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
     Private Sub COMMAND2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         Me.Close()
@@ -153,7 +156,6 @@ Friend Class frmRUN
         Else
             CURRENTS.CheckState = System.Windows.Forms.CheckState.Checked
         End If
-        DIRTY = 0
         ' A nonzero PLMAG hides the near-field option and all four labels.
         If Not PLMAG = 0 Then
             ELECTRIC.CheckState = System.Windows.Forms.CheckState.Unchecked
