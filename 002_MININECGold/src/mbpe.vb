@@ -341,7 +341,10 @@ Partial Friend Class mbpe
                 ' and 2 once VSWR rises above it again. After that, no further band edges are
                 ' taken.
                 If JP <> 2 Then
-                    If JP = 0 And VSWR(j) < BandwidthVSWR Then
+                    If JP = 0 And VSWR(j) < BandwidthVSWR And j = 1 Then
+                        ' The first point is already inside the band, so its lower edge is not known.
+                        JP = 3
+                    ElseIf JP = 0 And VSWR(j) < BandwidthVSWR Then
                         JP = 1
                         Freq1 = Freqs(j - 1)
                         Freq2 = Freqs(j)
@@ -399,11 +402,15 @@ Partial Friend Class mbpe
         If NumCoeff <= 0 Then
             Msg = "Model based parameters cannot be computed correctly."
             MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            FileClose(11)
+            FileClose(3)
             Exit Sub
         End If
         If DenCoeff <= 0 Then
             Msg = "Model based parameters cannot be computed correctly."
             MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            FileClose(11)
+            FileClose(3)
             Exit Sub
         End If
 
@@ -475,6 +482,9 @@ Partial Friend Class mbpe
 ERR_Renamed: 
         Msg = "Model based parameters cannot be computed correctly!"
         MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        FileClose(11)
+        FileClose(3)
+        FileClose(2)
 
     End Sub
 
@@ -485,6 +495,7 @@ ERR_Renamed:
 
         ' The report opens only if a run has written ZZ.OUT.
         If FILEEXISTS((Zout)) Then
+            On Error Resume Next
             IdProg = Shell(WWordPad & " " & Chr(34) & Zout & Chr(34), AppWinStyle.MaximizedFocus)
             If Err.Number > 0 Then
                 Err.Clear()
