@@ -52,7 +52,7 @@ Partial Module MINDISPL
         End If
 
         If SumFlag = 0 Then
-            Msg = FILENAME & vbCrLf & Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+            Msg = FILENAME & vbCrLf & Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
             PrintLine(3, Msg) : PrintLine(3, " ")
         End If
         Dim AV As String

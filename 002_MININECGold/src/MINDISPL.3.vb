@@ -63,7 +63,7 @@ Partial Module MINDISPL
         End If
 
         FileOpen(3, FILENAME & ".CPT", OpenMode.Output)
-        Msg = FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+        Msg = FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
         PrintLine(3, Msg)
         PrintLine(3, "")
         PrintLine(3, "COUPLING")
@@ -283,7 +283,7 @@ Err_Renamed:
         FileOpen(3, FILENAME & ".CRX", OpenMode.Output)
 
         If SumFlag = 0 Then
-            Msg = FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+            Msg = FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
             PrintLine(3, Msg)
             PrintLine(3, "")
         End If

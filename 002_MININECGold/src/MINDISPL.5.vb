@@ -376,7 +376,7 @@ OpLimit:
             Kill(FILENAME & ".GEV")
         End If
         FileOpen(5, FILENAME & ".GEV", OpenMode.Output)
-        Msg = FILENAME & Chr(13) & Chr(10) & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+        Msg = FILENAME & Chr(13) & Chr(10) & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
         PrintLine(5, Msg)
         PrintLine(5, "")
 

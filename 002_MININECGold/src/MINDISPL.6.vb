@@ -237,7 +237,7 @@ Finish:
         Dim H As Short
         On Error GoTo NextNodes
         FileOpen(6, FILENAME & ".NDT", OpenMode.Output)
-        Msg = FILENAME & vbCrLf & DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+        Msg = FILENAME & vbCrLf & DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
         PrintLine(6, Msg)
         PrintLine(6, "")
         PrintLine(6, "CURRENT PORT LOCATIONS")

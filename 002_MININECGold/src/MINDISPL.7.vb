@@ -47,7 +47,7 @@ Partial Module MINDISPL
         DB10 = 10 / Math.Log(10)
         ' The file name and time header is written only when SumFlag is 0.
         If SumFlag = 0 Then
-            Msg = FILENAME & vbCrLf & System.DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+            Msg = FILENAME & vbCrLf & System.DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
             PrintLine(3, Msg)
         Else
             PrintLine(3, "")
@@ -356,7 +356,7 @@ Inperr:
         Next N10
         If PLMAG = 0.0# And PowerInput(1) = 0.0# Then PowerCalc()
         FileOpen(3, FILENAME & ".DET", OpenMode.Output)
-        Msg = FILENAME & vbCrLf & System.DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+        Msg = FILENAME & vbCrLf & System.DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
         PrintLine(3, Msg)
         PrintLine(3, "")
         PrintLine(3, "POWER ANALYSIS")

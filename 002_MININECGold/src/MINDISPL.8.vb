@@ -294,7 +294,7 @@ ERRSPIRAL:
 
         ' The header is written only when SumFlag is 0.
         If SumFlag = 0 Then
-            Msg = FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy")
+            Msg = FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy")
             PrintLine(3, Msg)
             PrintLine(3, " ")
         End If

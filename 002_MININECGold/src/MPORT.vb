@@ -37,7 +37,7 @@ Friend Class MPORT
 		
 		FileOpen(3, FILENAME & ".MPT", OpenMode.Output)
 		
-		Msg = FILENAME & vbCrLf & Format(Now, "hh:mm:ss dddd, dd MMMM yyyy" & vbCrLf)
+		Msg = FILENAME & vbCrLf & Format(Now, "HH:mm:ss dddd, dd MMMM yyyy" & vbCrLf)
 		PrintLine(3, Msg)
 		Msg = "MULTI-PORT ADMITTANCE"
 		PrintLine(3, Msg)

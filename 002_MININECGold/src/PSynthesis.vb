@@ -170,7 +170,7 @@ Friend Class PSynthesis
         For I = 1 To N : V(I) = M(I, N + 1) / M(I, I) : Next I
 
         FileOpen(3, FILENAME & ".SYN", OpenMode.Output)
-        PrintLine(3, FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy"))
+        PrintLine(3, FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy"))
         PrintLine(3, "")
         PrintLine(3, "PATTERN SYNTHESIS")
         PrintLine(3, " ")

@@ -83,7 +83,7 @@ Module SAVELOAD
     FileOpen(3, FILENAME & ".AST", OpenMode.Output)
 
     ' write header and optional comment to output file
-    PrintLine(3, FILENAME & vbCrLf & Date.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy"))
+    PrintLine(3, FILENAME & vbCrLf & Date.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy"))
     PrintLine(3, "")
 
     ' write type of power input to output file

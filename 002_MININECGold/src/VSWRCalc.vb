@@ -54,7 +54,7 @@ Friend Class VSWRCalc
         VSFILE = FILENAME & ".VSR"
         ' OpenMode.Output overwrites any previous report with the same name.
         FileOpen(11, VSFILE, OpenMode.Output)
-        PrintLine(11, "VSWR ANALYSIS" & Chr(13) & Chr(10) & DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy"))
+        PrintLine(11, "VSWR ANALYSIS" & Chr(13) & Chr(10) & DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy"))
         PrintLine(11, "")
 
         ' These tab stops must match the ones in the row PrintLine calls.

@@ -209,7 +209,7 @@ Partial Friend Class mbpe
         ' until the coefficients are written.
         FileOpen(3, Zout, OpenMode.Output)
 
-        PrintLine(3, Zname & vbCrLf & DateTime.Now.ToString("hh:mm:ss dddd, dd MMMM yyyy"))
+        PrintLine(3, Zname & vbCrLf & DateTime.Now.ToString("HH:mm:ss dddd, dd MMMM yyyy"))
         PrintLine(3, "")
 
         [PrintLine](3, "Characteristic impedance           = " & NORMVSWR)
