@@ -20,6 +20,11 @@ Partial Friend Class frmAbout
         Me.lblTitle.Text = MINITITLE & " " & MINIVERSION
         Label2.Text = "May 2023"
 	End Sub
+    Private Sub frmAbout_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim img As System.Drawing.Image = picIcon.Image
+        picIcon.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
     Private Sub picIcon_Click(sender As Object, e As EventArgs) Handles picIcon.Click
         Dim MsgStr As String
         MsgStr = "This version of " & MININEC_Gold.MINITITLE & vbCrLf
