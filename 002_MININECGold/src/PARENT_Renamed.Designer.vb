@@ -235,7 +235,7 @@
         'exit_Renamed
         '
         Me.exit_Renamed.Name = "exit_Renamed"
-        Me.exit_Renamed.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.exit_Renamed.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.exit_Renamed.Size = New System.Drawing.Size(455, 34)
         Me.exit_Renamed.Text = "Exit"
         '
