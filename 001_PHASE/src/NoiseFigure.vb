@@ -57,7 +57,8 @@ Friend Class NoiseFigure
         Exit Sub
 Command1_Click_Error:
         If Err.Number = 53 Then
-            idProg = Shell(WWordPad & " """ & TEMP3 & """", AppWinStyle.MaximizedFocus, True)
+            Msg = "Error in " & MERR & vbCr & ErrorToString(Err.Number) & vbCr & TEMP3
+            System.Windows.Forms.MessageBox.Show(Msg, MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
         Else
             Msg = "Error in " & MERR & vbCr & ErrorToString(Err.Number)
             System.Windows.Forms.MessageBox.Show(Msg, MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)

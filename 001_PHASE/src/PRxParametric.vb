@@ -303,7 +303,8 @@ PAError1:
 Command1_Click_Error:
         If Err.Number = 53 Then
             'File not found
-            idProg = Shell(WWordPad & " """ & TEMP3 & """", 3, True)
+            Msg = "Error in " & MERR & vbCr & ErrorToString(Err.Number) & vbCr & TEMP3
+            System.Windows.Forms.MessageBox.Show(Msg, MERR, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
         Else
             Msg = "Error in " & MERR & vbCr
             Msg = Msg & ErrorToString(Err.Number)
