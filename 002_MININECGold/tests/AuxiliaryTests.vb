@@ -62,4 +62,14 @@ Public Class AuxiliaryTests
         Global.MININEC_Gold.My.MyProject.Forms.ScienceGraph.Close()
         form.Close()
     End Sub
+    <Fact>
+    Public Sub AMultiplicativeSweepIsWrittenWithItsFactor()
+        NIFREQ = 1 : LFREQ(1) = 0.001 : SFREQ(1) = 2 : NSFREQ(1) = 3 : TFREQ(1) = 1     ' 0.001, 0.002, 0.004 MHz
+        Dim footing As New FOOTING()
+        footing.Show()
+        footing.Command2.PerformClick()
+        footing.Close()
+        Dim f = IO.File.ReadAllLines(IO.Path.Combine(Shown, "ZFOOT.OUT")).Skip(6).Select(Function(r) Math.Round(Val(r.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(0)), 6))
+        Assert.Equal({0.001, 0.002, 0.004}, f)
+    End Sub
 End Class

@@ -81,4 +81,29 @@ Public Class DisplayTests
         Assert.Equal(NP, CurrentTotal)
         Assert.Equal(10, Enumerable.Range(1, NP).OrderByDescending(Function(k) PDATA(3, k)).First())
     End Sub
+    <Fact>
+    Public Sub ShowingTheSolutionMatrixKeepsTheSavedFile()
+        Dipole() : Solve(matrixFiles:=True)
+        Display().ListResults()
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}     ' closes "Solution matrices are saved in ..."
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        Table("solution matrix", ".ZM")
+        ok.Dispose()
+        Assert.True(IO.File.Exists(FILENAME & ".ZM"))
+    End Sub
+
+    <Fact>
+    Public Sub NearFieldContourOfTheXYPlanePutsEachPointInItsCell()
+        NNEAR(1) = 2 : NNEAR(2) = 2 : NNEAR(3) = 1 : CURVE(1) = 1
+        ReDim PDATA(9, 4)
+        For v As Integer = 1 To 4                    ' x slowest, as the solver writes the near-field grid
+            PDATA(0, v) = (v - 1) \ 2 : PDATA(1, v) = (v - 1) Mod 2 : PDATA(2, v) = 0.5! : PDATA(3, v) = v
+        Next v
+        DISTYPE = DISNFS : PD1 = 0 : PD2 = 3 : NVAL1 = 0.5! : nChart = 120
+        Dim g = Global.MININEC_Gold.My.MyProject.Forms.ScienceGraph
+        g.Show()
+        Assert.Equal(2.0, g.Pesgo1.PeData.Z(1, 0))   ' subset y = 1, point x = 0
+        Assert.Equal(4.0, g.Pesgo1.PeData.Z(1, 1))
+        g.Close()
+    End Sub
 End Class

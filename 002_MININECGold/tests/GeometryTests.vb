@@ -109,6 +109,15 @@ Public Class GeometryTests
         GetType(PARENT_Renamed).GetMethod("STARTUP", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Global.MININEC_Gold.My.MyProject.Forms.PARENT_Renamed, Nothing)
         Assert.Equal({0.02!, 0.2!}, {GEOWARN(1), GEOERROR(1)})
     End Sub
+    <Fact>
+    Public Sub AWireEndCapSetToYesIsStored()
+        Dipole()
+        CAP(0, 1) = 0                                ' first end capped: its row shows "yes"
+        Dim form As New WIRE()
+        form.Show()
+        form.Command4.PerformClick()                 ' Store
+        Assert.Equal({0S, 1S}, {CAP(0, 1), CAP(1, 1)})
+    End Sub
 End Class
 
 ''' <summary>Canonical structure mesh, flat plate (BOX.PlateMesh).</summary>

@@ -38,4 +38,17 @@ Public Class ModelTests
         Assert.Equal({-0.25, 0.25}, {chart.Pe3do1.PeData.Y(0, 0), chart.Pe3do1.PeData.Y(0, 1)})
         chart.Close()
     End Sub
+    <Fact>
+    Public Sub FrequencyAddAppendsOneSelectedRowSoDeleteRemovesOnlyIt()
+        NIFREQ = 3
+        For I = 1 To 3 : LFREQ(I) = 100 * I : SFREQ(I) = 0 : NSFREQ(I) = 1 : TFREQ(I) = 0 : Next
+        Dim form As New FREQUENCY()
+        form.Show()
+        form._txtINPUT_0.Text = "400" : form._txtINPUT_1.Text = "0" : form._txtINPUT_2.Text = "1"
+        form.Command1.PerformClick()
+        Assert.Equal({3}, form.List1.SelectedIndices.Cast(Of Integer)().ToArray())   ' appended, alone selected
+        form.Command3.PerformClick()
+        Assert.Equal(3, form.List1.Items.Count)
+        form.Close()
+    End Sub
 End Class

@@ -46,4 +46,13 @@ Public Class ScreenTests
         Assert.Equal("IMPEDANCE INTERPOLATION (MBPE)", said)    ' the message box, "There are insufficient samples!"
         Assert.True(form.IsDisposed)
     End Sub
+    <Fact>
+    Public Sub ANearFieldGridOf200By200PointsIsSaved()
+        Dim near As New NEARFIELD()
+        near.Show()
+        near._txtFIELD_2.Text = "200" : near._txtFIELD_5.Text = "200" : near._txtFIELD_8.Text = "1"
+        near.Command1.PerformClick()                 ' 200 * 200 overflowed a Short
+        Assert.Equal(200S, NNEAR(1)) : Assert.Equal(200S, NNEAR(2))
+        Assert.True(near.IsDisposed)
+    End Sub
 End Class

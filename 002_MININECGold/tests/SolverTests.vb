@@ -83,4 +83,14 @@ Public Class SolverTests
         Global.MININEC_Gold.My.MyProject.Forms.frmTABDISPLAY.ListResults()
         Assert.Contains("solution matrix", Global.MININEC_Gold.My.MyProject.Forms.frmTABDISPLAY.List1.Items.Cast(Of String)())
     End Sub
+    <Fact>
+    Public Sub ComputationOptionsSolvesAnEditedModelAsEdited()
+        Dipole() : Solve()
+        LFREQ(1) = 300 : DIRTY = 1                   ' edited after the last save
+        Dim run As New frmRUN()
+        run.Show()
+        run.Command1_Click(run.Command1, EventArgs.Empty)
+        run.Close()
+        Assert.Equal(300, Val(IO.File.ReadAllLines(FILENAME & ".CR")(0)))
+    End Sub
 End Class
