@@ -3,7 +3,7 @@
 ''' therefore replaces the table for everything that reads RGBColor, and it writes the entries one
 ''' by one rather than swapping in a finished table.
 ''' </summary>
-Module Module1
+Module ColorMaps
     ''' <summary>
     ''' Fills the RGBColor table with the palette that ColorPalette selects. Each palette routine
     ''' writes every entry from 0 to 255, so nothing from an earlier palette survives a switch.
