@@ -102,18 +102,18 @@ Friend Class Newplotdesc
         ABSCISSA = CType(vcombo0.Items(vcombo0.SelectedIndex), String)
         ORDINATE = CType(vcombo1.Items(vcombo1.SelectedIndex), String)
         ' For near fields there is no Exit Sub here. The near-field branch below matches no
-        ' OptionType case for 3-D and then exits, so Form1 is the only window opened.
+        ' OptionType case for 3-D and then exits, so Graph3D is the only window opened.
         If Option1(3).Checked = True Then
             '3-D graph
             If DISTYPE = DISCURRENT Or DISTYPE = DISCHARGE Then
                 ' nChart must be assigned before Show.
                 nChart = 750
-                My.Forms.Form1.Show()
+                My.Forms.Graph3D.Show()
                 Exit Sub
             End If
             If DISTYPE = DISNFS Or DISTYPE = DISNFA Then
                 nChart = 450
-                My.Forms.Form1.Show()
+                My.Forms.Graph3D.Show()
             End If
         End If
         If DISTYPE < 4 Then

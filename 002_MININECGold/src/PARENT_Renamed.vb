@@ -264,7 +264,7 @@ Friend Class PARENT_Renamed
 	End Sub
 	
 	Public Sub mnuModel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuModel.Click
-        ' Any runtime error in this handler, including one raised while Form1 is shown, goes to
+        ' Any runtime error in this handler, including one raised while Graph3D is shown, goes to
         ' the "graph option not available" message.
         On Error GoTo L0
         ClearAllToolStripMenuItem_Click()
@@ -275,11 +275,11 @@ Friend Class PARENT_Renamed
             Exit Sub
         End If
 
-        ' Form1 opens with WI and WSEC reset to 0.
+        ' Graph3D opens with WI and WSEC reset to 0.
         WI = 0
         WSEC = 0
         nChart = 650
-        Form1.Show()
+        Graph3D.Show()
         Exit Sub
 
 L0:

@@ -31,7 +31,7 @@ Public Class ModelTests
     Public Sub GeometryDisplayDrawsTheModel()
         Dipole()
         nChart = 650
-        Dim chart As New Form1()
+        Dim chart As New Graph3D()
         chart.Show()
         ' One subset a wire, from end 1 to end 2 (the chart's Y axis is the model's z).
         Assert.Equal(1, chart.Pe3do1.PeData.Subsets)

@@ -1,6 +1,6 @@
 ' Stand-in for Gigasoft ProEssentials (the charting library, not to be had here): the Pe3do (3-D),
 ' Pesgo (x-y and contour) and Pepso (polar and Smith) controls, with only the members that MININEC
-' GOLD's Form1, ScienceGraph and PolarGraph use. It keeps what is set and draws the data plainly:
+' GOLD's Graph3D, ScienceGraph and PolarGraph use. It keeps what is set and draws the data plainly:
 ' the titles as text, each subset's points joined, the axes with their numbers.
 Option Strict Off
 Option Explicit On
@@ -209,7 +209,7 @@ Namespace Gigasoft.ProEssentials
                 s = Trim(Replace(s & "", "|", "   "))
                 If s <> "" Then Say(g, s, ink, Width / 2, y, StringAlignment.Center) : y += Font.Height
             Next
-            ' one line: the annotation table's texts (Form1's legend), then the subsets' labels
+            ' one line: the annotation table's texts (Graph3D's legend), then the subsets' labels
             For i = 0 To PeAnnotation.Table.Rows - 1
                 For j = 0 To PeAnnotation.Table.Columns - 1
                     s = PeAnnotation.Table.Text(i, j) & "  "

@@ -4,7 +4,7 @@ Imports Gigasoft.ProEssentials.Enums
 ''' A single chart window. The nChart value decides which of three builders fills Pe3do1, and the
 ''' hotkeys rebuild it.
 ''' </summary>
-Public Class Form1
+Public Class Graph3D
     Dim AxisDisplay As Short
     Dim CurrentNodeDisplay As Short
     Dim SourceLoadNodeDisplay As Short
@@ -12,7 +12,7 @@ Public Class Form1
 
     Dim DegToRad As Single
     Dim OldTitle As String
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Graph3D_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Title As String
 
         WindowState = FormWindowState.Maximized

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form1
+Partial Class Graph3D
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -33,14 +33,14 @@ Partial Class Form1
         Me.Pe3do1.TabIndex = 0
         Me.Pe3do1.Text = "Pe3do1"
         '
-        'Form1
+        'Graph3D
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(593, 501)
         Me.Controls.Add(Me.Pe3do1)
         Me.KeyPreview = True
-        Me.Name = "Form1"
+        Me.Name = "Graph3D"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultBounds
         Me.Text = "3DGraph"
         Me.ResumeLayout(False)
