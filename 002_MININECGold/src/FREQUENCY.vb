@@ -72,8 +72,8 @@ Friend Class FREQUENCY
                 total += MINDISPL.EVAL(v)
             Next
             total += MINDISPL.EVAL(Mid(TempList, 29, 8))
-            If total > 200 Then
-                Msg = "The number of frequencies exceeds the maximum of " & Str(200S) & " !"
+            If total > MNFREQ Then
+                Msg = "The number of frequencies exceeds the maximum of " & Str(MNFREQ) & " !"
                 MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
@@ -129,8 +129,8 @@ Friend Class FREQUENCY
                 End If
             Next
             total += MINDISPL.EVAL(Mid(TempList, 29, 8))
-            If total > 200 Then
-                Msg = "The number of frequencies exceeds the maximum of " & Str(200S) & " !"
+            If total > MNFREQ Then
+                Msg = "The number of frequencies exceeds the maximum of " & Str(MNFREQ) & " !"
                 MessageBox.Show(Msg, MERR, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
