@@ -125,7 +125,7 @@ Friend Class FREQUENCY
                 If Index - 1 <> i Then
                     item = .Items(i)
                     x = Mid(item, 29, 8)
-                    total += MINDISPL.EVAL(CStr(CInt(x)))
+                    total += x
                 End If
             Next
             total += MINDISPL.EVAL(Mid(TempList, 29, 8))
