@@ -52,6 +52,11 @@ Public Class ElectricalTests
             blocks += 1 : I += 1 + 2 * NP
         Loop
         Assert.Equal(6, blocks)
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}     ' closes the error box of an overflowing plot buffer
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        DISPLAYTYPE = 2 : CURRENT()
+        ok.Dispose()
+        Assert.Equal(6 * NP, CurrentTotal)           ' the current plot holds every incidence
     End Sub
 
     <Fact>
@@ -98,22 +103,5 @@ Public Class ElectricalTests
         form.Show()
         Assert.Equal({"1", "2"}, {form._txtINPUT_3.Text, form._txtINPUT_4.Text})
         form.Command7.PerformClick()
-    End Sub
-    <Fact>
-    Public Sub APlaneWaveCurrentPlotHoldsEveryIncidence()
-        Dipole()
-        NSOURCE = 0
-        Dim form As New PWAVE()
-        form.Show()
-        form._txtFIELD_0.Text = "30" : form._txtFIELD_1.Text = "45" : form._txtFIELD_2.Text = "3"
-        form._txtFIELD_3.Text = "10" : form._txtFIELD_4.Text = "90" : form._txtFIELD_5.Text = "2"
-        form._txtFIELD_6.Text = "20" : form._txtFIELD_7.Text = "2"
-        form.Command1.PerformClick()
-        Solve()
-        Dim ok As New Timer With {.Interval = 300, .Enabled = True}     ' closes the error box of an overflowing plot buffer
-        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
-        DISPLAYTYPE = 2 : CURRENT()
-        ok.Dispose()
-        Assert.Equal(6 * NP, CurrentTotal)           ' 6 incidences of NP points each
     End Sub
 End Class
