@@ -191,7 +191,8 @@ Friend Class PRxParametric
                     ' and RxArrayAnalysis sets only the field to 2.
                     If Me.PAError = 2 Then
                         FileClose(3)
-                        Exit Sub
+                        PAError = 1
+                        GoTo PARestore
                     End If
                     Select Case Combo1.SelectedIndex
                         'Put TEMP = the correct variable
@@ -238,6 +239,7 @@ Friend Class PRxParametric
             Case 5 : PRxCostElement = ParaAnaLastVal '(cost per element) ($)
             Case 6 : PRxScanAngle = ParaAnaLastVal '(scan angle) (DEG)
         End Select
+PARestore:
         'Restore System variable values
         PRxGT = PRxGTSave
         ' All seven inputs are restored, so producing the report leaves the model values

@@ -169,6 +169,8 @@ Module SAVELOAD
         ' Fields are read by position, so this sequence must keep the same order and count as the
         ' WriteLine sequence in MINISAVE. A new field has to go in at the same place in both.
         FileOpen(1, FILENAME & FDESIG, OpenMode.Input)
+        ' A file that cannot be opened is not loaded: the settings file keeps the last project.
+        If Err.Number <> 0 Then GoTo L2
 
         Input(1, EIRPFreq)
         Input(1, EIRPNumElements)

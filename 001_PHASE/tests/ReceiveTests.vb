@@ -53,6 +53,20 @@ Public Class ReceiveTests
     End Sub
 
     <Fact>
+    Public Sub ASweepStoppedByTheCalculationPutsTheInputsBack()
+        ParRxCombo1 = 0 : ParRxCombo2 = 0 : ParRxCombo3 = 6
+        ParRx0 = 4 : ParRx1 = 50 : ParRx2 = 3 : ParRx3 = 0 : ParRx4 = 10 : ParRx5 = 2   ' 104 dB/K overflows the element count
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        Dim P As New PRxParametric
+        P.Show()
+        P.Command1.PerformClick()
+        ok.Dispose()
+        P.Close()
+        Assert.Equal({4.0!, 50.0!}, {PRxGT, PRxScanAngle})
+    End Sub
+
+    <Fact>
     Public Sub TwoStageChainCascadesByFriis()
         Dim F As New NoiseFigure
         F.Show()

@@ -15,6 +15,14 @@ Public Class SaveLoadTests
         Assert.Equal(128, GTNumElements)
         Assert.Equal(7.0!, ParRx5)
         Assert.Equal(3.0!, NumArray)
+        ' a file gone before it is opened leaves the last project in the settings file
+        FILENAME = IO.Path.Combine(IO.Path.GetTempPath(), "phase_gone")
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        MINILOAD()
+        ok.Dispose()
+        Assert.Equal(IO.Path.Combine(IO.Path.GetTempPath(), "phase_saveload"), IO.File.ReadLines(DIRNAME & "PHASE GOLD.ini").First())
+        Assert.EndsWith("[NO FILE LOADED]", Global.PHASE.My.MyProject.Forms.PARENT_Renamed.Text)
     End Sub
 
     <Fact>

@@ -331,7 +331,7 @@ Partial Module MINDISPL
         ' 1 pixel = 1/72 inch
         ' 1 twip  = 1/1440 inch
         '-----------------------------------------
-		TwipsToPixels = Int(CDbl(Twips / 1400))
+		TwipsToPixels = Int(CDbl(Twips / 20))
 	End Function
 	
 	Function PixelsToTwips(ByVal Pixels) As Object
@@ -340,7 +340,7 @@ Partial Module MINDISPL
         ' 1 pixel = 1/72 inch
         ' 1 twip  = 1/1440 inch
         '-----------------------------------------
-		PixelsToTwips = Int(CDbl(Pixels * 1400))
+		PixelsToTwips = Int(CDbl(Pixels * 20))
 	End Function
 	
 	Function ATAN2(ByVal XX As Single, ByVal YY As Single) As Single

@@ -461,7 +461,10 @@ Path:
         FileOpen(2, UserDir & "MINIRUN.BAT", OpenMode.Output)
         If FILEEXISTS(MINIMULTIFILE) Then
           MINIMULTIFILE = Left(MINIMULTIFILE, Len(MINIMULTIFILE) - 4)
+          ' DeleteFiles clears the results of FILENAME, so it names this problem for the call.
+          FName = FILENAME : FILENAME = MINIMULTIFILE
           DeleteFiles()
+          FILENAME = FName
           ' Paths are quoted so that names with spaces survive; the argument is the base name
           ' without extension.
           RunString = ChrW(34) & DIRNAME & PgmCurrent & ChrW(34) & " " & ChrW(34) & MINIMULTIFILE & ChrW(34)
@@ -1760,7 +1763,8 @@ Path:
         MININECWT.Write(dummy2)
       Next I1
       For I1 = 1 To NW
-        dummy2 = CType(A(I1) * dummy, Single)
+        ' A radius in degrees is held in meters, as MINILOAD leaves it.
+        If DimType < 4 Then dummy2 = CType(A(I1) * dummy, Single) Else dummy2 = A(I1)
         MININECWT.Write(dummy2)
         MININECWT.Write(CA(I1))
         MININECWT.Write(CB(I1))
@@ -1780,15 +1784,15 @@ Path:
       MININECWT.Write(BoundaryType)
       MININECWT.Write(NM)
       MININECWT.Write(NR)
-      dummy2 = CType(RR, Single)
+      If DimType < 4 Then dummy2 = CType(RR * dummy, Single) Else dummy2 = RR
       MININECWT.Write(dummy2)
       If NM > 0 Then
         For I1 = 1 To NM
           MININECWT.Write(T(I1))
           MININECWT.Write(V(I1))
-          dummy2 = CType(U(I1), Single)
+          dummy2 = CType(U(I1) * dummy, Single)
           MININECWT.Write(dummy2)
-          dummy2 = CType(H(I1), Single)
+          dummy2 = CType(H(I1) * dummy, Single)
           MININECWT.Write(dummy2)
         Next I1
       End If
@@ -2022,11 +2026,6 @@ Path:
         End If
       End If
 
-      If NTxLines > 0 And dummy <> 1.0# Then
-        For I1 = 1 To NTxLines
-          TxLength(I1) = dummy * TxLength(I1)
-        Next I1
-      End If
       If NORMVSWR < 1.0E-30 Then NORMVSWR = 50
       MININECWT.Write(NORMVSWR)
     End Using

@@ -115,6 +115,7 @@ Public Class GeometryTests
         CAP(0, 1) = 0                                ' first end capped: its row shows "yes"
         Dim form As New WIRE()
         form.Show()
+        Assert.Equal(form.Width + 5, Global.MININEC_Gold.My.MyProject.Forms.currentNode.Left)   ' 100 twips to its right
         form.Command4.PerformClick()                 ' Store
         Assert.Equal({0S, 1S}, {CAP(0, 1), CAP(1, 1)})
     End Sub

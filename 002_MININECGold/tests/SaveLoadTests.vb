@@ -32,6 +32,44 @@ Public Class SaveLoadTests
     End Sub
 
     <Fact>
+    Public Sub LengthsInFeetAndARadiusInDegreesComeBackAfterSavingTwice()
+        Dipole()
+        EnvType = 1 : NR = 4 : RR = 0.01 : NM = 1 : T(1) = 13 : V(1) = 0.005 : U(1) = 10 ^ 30 : H(1) = 2
+        NTxLines = 1 : TxPort1(1) = 1 : TxPort2(1) = 10 : TxLenZo(1) = 50 : TxLength(1) = 10
+        DimType = 2                         ' feet
+        MINISAVE() : MINISAVE()
+        INITIALIZE() : MINILOAD()
+        Assert.Equal(10, TxLength(1), 4)
+        Assert.Equal(0.01, RR, 6)
+        Assert.Equal(2, H(1), 5)
+        DimType = 4 : A(1) = 0.001          ' degrees, where a wire's radius stays in meters
+        MINISAVE()
+        INITIALIZE() : MINILOAD()
+        Assert.Equal(0.001, A(1), 7)
+    End Sub
+
+    <Fact>
+    Public Sub ABatchRunKeepsTheResultsOfTheLoadedProblem()
+        Dim loaded = IO.Path.Combine(IO.Path.GetTempPath(), "mn_27"), batch = loaded & "b"
+        FILENAME = loaded
+        Dipole()
+        Solve()
+        FILENAME = batch : MINISAVE() : FILENAME = loaded
+        IO.File.Delete(batch & ".P")
+        Dim ok As New Timer With {.Interval = 300, .Enabled = True}     ' picks the batch problem in the dialog
+        AddHandler ok.Tick, Sub()
+                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                    f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = batch & ".DGE"
+                                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                Next
+                            End Sub
+        BatchRunDialog()
+        ok.Dispose()
+        Assert.True(IO.File.Exists(batch & ".P"))
+        Assert.True(IO.File.Exists(loaded & ".P"))
+    End Sub
+
+    <Fact>
     Public Sub DeletingTheWorkingFilesKeepsTheProblemDescriptionFiles()
         Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "mn_17")).FullName
         FILENAME = folder & "\dw"             ' joined as the program joins it, so the form finds the folder
